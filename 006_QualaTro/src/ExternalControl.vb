@@ -1,0 +1,5 @@
+Public Class ExternalControl
+    Public Shared Sub ChangeUI(uiString As String)
+
+    End Sub
+End Class

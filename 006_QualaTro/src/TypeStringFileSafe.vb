@@ -1,4 +1,3 @@
-Namespace SyraVio
 
     ''' <summary>
     ''' Object type like string but able to be saved to file
@@ -123,6 +122,3 @@ Namespace SyraVio
         End Function
 
     End Structure
-
-
-End Namespace

@@ -5,7 +5,12 @@ Namespace SharpDX.Direct3D9
     End Class
     Public Class Texture
     End Class
+    <Flags()>
     Public Enum VertexFormat
-        None
+        None = 0
+        Position = 2
+        Normal = 16
+        Diffuse = 64
+        Texture1 = 256
     End Enum
 End Namespace

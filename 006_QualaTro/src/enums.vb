@@ -35,6 +35,7 @@ Public Enum Months
     October
     November
     December
+    NotSet
 End Enum
 ''' <summary>
 ''' FreshInstall is -1 and sits outside the real languages 0 to 4, so it cannot be confused with
@@ -229,6 +230,7 @@ End Enum
 Public Enum fanPEnum
     StaticMethod = 1
     TotalMethod = 0
+    fanNoP = 2
 End Enum
 Public Enum PumpDataTypes
     none
@@ -255,6 +257,7 @@ Public Enum fanTypes 'keep individual lists
     FixedFlow
     RestrictedFlow
     FixedPower
+    fanCatalogue
 End Enum
 Public Enum SensorTypeList
     'they are difined as 100 intervals of Sensors and atmospherics
@@ -305,6 +308,10 @@ Public Enum typeFittingSelect
     Tank = 400
     Junction = 500
     Monitor = 600
+    surfaceLoss = 700
+    threeWayLoss = 800
+    tankExit = 900
+    spray = 1000
 End Enum
 
 Public Enum typeTankEnum
@@ -398,6 +405,8 @@ Public Enum ReferenceElementType
     TRIANGLE
     TEXT
 
+    ref3D
+    ref2D
 End Enum
 Public Enum HeatSimResult
     AllOK

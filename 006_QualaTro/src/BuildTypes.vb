@@ -1,0 +1,49 @@
+' Records that the parts declare and hand on but whose contents no job of this library reads.
+Public Class SensorSchemaType
+End Class
+Public Class SensorSchemaMapped
+    Public gTime As Date
+End Class
+Public Class RegulatorPointType
+End Class
+Public Class TypeVentsimFileHeader
+End Class
+Public Class TypeUnits
+End Class
+Public Class Maths
+End Class
+Public Class CoolingTWL
+End Class
+Public Class CoolingACP2
+End Class
+Public Class DefaultColorSpectrum
+End Class
+Public Class cColor
+    Public Argb As Integer
+    Public Sub New(_argb As Integer)
+        Argb = _argb
+    End Sub
+End Class
+Public Class colorArray
+    Public Index As cColor
+    Public Sub New(_index As cColor)
+        Index = _index
+    End Sub
+End Class
+Public Class v_fanAirway
+    Public Type As fanTypes
+    Public fanFamilyGuid As Guid
+    Public ElectricalPower As Single
+End Class
+Public Class eventRecordingType
+End Class
+Public Class TypeArrayValue
+End Class
+Public Class TypeVentsimSensor
+End Class
+Namespace Global.hseNomogram
+    Public Class NormalTempEffective
+    End Class
+    Public Class BasicTempEffective
+    End Class
+End Namespace

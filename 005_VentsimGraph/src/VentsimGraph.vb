@@ -18,9 +18,81 @@ Public Structure typeAirwayDirection
 
 End Structure
 
+Public Enum EnumAirwayClassification
+    None
+    ShotSection
+End Enum
+
+Public Enum EscapeType
+    None
+End Enum
+
+Public Enum EscapeFrom
+    None
+End Enum
+
+Public Enum enumMeshTypes
+    None
+End Enum
+
 #End Region
 
 #Region "Classes"
+
+''' <summary>
+''' The airway and node lists the path finder and escape destinations read. Callers fill them;
+''' Airways(0) is unused and an airway slot left Nothing does not exist.
+''' </summary>
+Public Class VentsimGraph
+    Public Airways As New List(Of GraphAirway)
+    Public Nodes As New List(Of Node)
+    ''' <summary>Airway numbers by list position, read by GetAirwaysListed.</summary>
+    Public AirwaysListed As New List(Of Integer)
+
+    Public Function GetAirwayListLength() As Integer
+        Return Airways.Count
+    End Function
+    Public Function GetAirwayExists(ByVal i As Integer) As Boolean
+        Return Airways(i) IsNot Nothing
+    End Function
+    Public Function GetAirwayDeleted(ByVal i As Integer) As Boolean
+        Return Airways(i).deleted
+    End Function
+    Public Function GetAirwayClassification(ByVal i As Integer) As EnumAirwayClassification
+        Return Airways(i).classification
+    End Function
+    Public Function GetAirwaysListed(ByVal n As Integer) As Integer
+        Return AirwaysListed(n)
+    End Function
+    Public Function GetNodeListLength() As Integer
+        Return Nodes.Count
+    End Function
+    Public Function GetAirwayStartNode(ByVal i As Integer) As Integer
+        Return Airways(i).startNode
+    End Function
+    Public Function GetAirwayEndNode(ByVal i As Integer) As Integer
+        Return Airways(i).endNode
+    End Function
+End Class
+
+''' <summary>
+''' One airway of the graph.
+''' </summary>
+Public Class GraphAirway
+    Public name As String
+    Public actualRegulatorSet As Boolean
+    Public actualRegulatorValue As Double
+    Public deleted As Boolean
+    Public classification As EnumAirwayClassification
+    Public startNode As Integer
+    Public endNode As Integer
+End Class
+
+Public Class typeNodeMeshStructure
+End Class
+
+Public Class typeAirwayMeshStructure
+End Class
 
 ''' <summary>
 ''' One loop for the airflow solve. Each entry in mesh is an airway index paired with the

@@ -284,8 +284,8 @@ Public Class Node
         exitNodes = New List(Of NodeConnection)
     End Sub
     Public Sub New(ByVal node As Node)
-        entryNodes = New List(Of NodeConnection)
-        exitNodes = New List(Of NodeConnection)
+        entryNodes = node.entryNodes.ToList
+        exitNodes = node.exitNodes.ToList
     End Sub
 End Class
 

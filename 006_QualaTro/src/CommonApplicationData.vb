@@ -66,8 +66,8 @@ Public Class CommonApplicationData
         Get
 
             ' For company "Co" and application "App", this gives the settings folder followed
-            ' by \Co\App.
-            Return Me.CompanyFolderPath & "\" & Me._multiUserApplicationFolder
+            ' by \Co\App (/Co/App under Mono on Linux).
+            Return Me.CompanyFolderPath & Path.DirectorySeparatorChar & Me._multiUserApplicationFolder
 
         End Get
     End Property
@@ -75,7 +75,7 @@ Public Class CommonApplicationData
     Public ReadOnly Property CompanyFolderPath() As String
         Get
 
-            Return CommonApplicationData._settingsFolder & "\" & Me._multiUserCompanyFolder
+            Return CommonApplicationData._settingsFolder & Path.DirectorySeparatorChar & Me._multiUserCompanyFolder
 
         End Get
     End Property
@@ -86,7 +86,7 @@ Public Class CommonApplicationData
 
     Public Overrides Function ToString() As String
 
-        Dim value As String = ""
+        Dim value As String = ApplicationFolderPath
 
         Return value
 

@@ -7,6 +7,7 @@ Public Enum TypeGas
     CO2
     CO
     H2O
+    Ar
 End Enum
 
 Public Enum ConcentrationRange
@@ -15,19 +16,20 @@ End Enum
 
 Public Structure GasProperties
     Public Name As String
-    ''' <summary>kg/m3 at 20 C and 101.325 kPa</summary>
+    ''' <summary>kg/m3 at 20 C and 101.325 kPa (ideal gas, pM/RT)</summary>
     Public Density As Single
-    ''' <summary>mass fraction in standard (dry) air</summary>
+    ''' <summary>mass fraction in standard (dry) air; its CO2 counts as none (see IsStandardGas)</summary>
     Public StandardAir As Double
 End Structure
 
 Public Module GasPropertiesModule
     Public GasPropertiesList As GasProperties() = {
-        New GasProperties With {.Name = "N2", .Density = 1.1646, .StandardAir = 0.7681},
+        New GasProperties With {.Name = "N2", .Density = 1.1646, .StandardAir = 0.7557},
         New GasProperties With {.Name = "O2", .Density = 1.3302, .StandardAir = 0.2314},
-        New GasProperties With {.Name = "CO2", .Density = 1.8296, .StandardAir = 0.0005},
+        New GasProperties With {.Name = "CO2", .Density = 1.8295, .StandardAir = 0},
         New GasProperties With {.Name = "CO", .Density = 1.1644, .StandardAir = 0},
-        New GasProperties With {.Name = "H2O", .Density = 0.7489, .StandardAir = 0}}
+        New GasProperties With {.Name = "H2O", .Density = 0.7489, .StandardAir = 0},
+        New GasProperties With {.Name = "Ar", .Density = 1.6607, .StandardAir = 0.0129}}
 End Module
 
 Public Module AnalysisSettings

@@ -12,58 +12,55 @@
         ''' </summary>
         Private _value As String
 
-        ''' <summary>
-        ''' The argument is ignored, so _value is not assigned here.
-        ''' </summary>
         Private Sub New(ByVal value As String)
-
+            _value = value
         End Sub
 
         ''' <summary>
         ''' The widening conversions let a String and this type be assigned to each other without a
-        ''' cast. Each returns the default value.
+        ''' cast.
         ''' </summary>
         Public Shared Widening Operator CType(ByVal value As String) As TypeStringFileSafe
-            Return Nothing
+            Return New TypeStringFileSafe(value)
         End Operator
 
 
         Public Shared Widening Operator CType(ByVal value As TypeStringFileSafe) As String
-            Return Nothing
+            Return value._value
         End Operator
 
         Public Shared Operator +(ByVal a1 As TypeStringFileSafe, ByVal a2 As TypeStringFileSafe) As TypeStringFileSafe
-            Return Nothing
+            Return New TypeStringFileSafe(a1._value & a2._value)
         End Operator
 
         ''' <summary>
-        ''' Both = and &lt;&gt; return True for any pair of operands.
+        ''' Compares the text; Nothing equals "".
         ''' </summary>
         Public Shared Operator =(ByVal a1 As TypeStringFileSafe, ByVal a2 As TypeStringFileSafe) As Boolean
-            Return True
+            Return a1._value = a2._value
         End Operator
 
         Public Shared Operator =(ByVal a1 As TypeStringFileSafe, ByVal a2 As String) As Boolean
-            Return True
+            Return a1._value = a2
         End Operator
 
         Public Shared Operator <>(ByVal a1 As TypeStringFileSafe, ByVal a2 As TypeStringFileSafe) As Boolean
-            Return True
+            Return Not a1 = a2
         End Operator
 
 
         Public Shared Operator <>(ByVal a1 As TypeStringFileSafe, ByVal a2 As String) As Boolean
-            Return True
+            Return Not a1 = a2
         End Operator
 
 
         Public Function Trim() As TypeStringFileSafe
-            Return Nothing
+            Return ToString.Trim
         End Function
 
 
         Public Function ToUpperInvariant() As TypeStringFileSafe
-            Return Nothing
+            Return ToString.ToUpperInvariant
         End Function
 
 
@@ -75,9 +72,8 @@
         ''' <returns></returns>
         ''' <remarks></remarks>
         Public Function Substring(ByVal from As Integer, ByVal length As Integer) As TypeStringFileSafe
-            ' Returns the default instance for any from and length, including out-of-range values,
-            ' so it never throws.
-            Return Nothing
+            ' Mid: a section past the end is cut short; from below 1 throws ArgumentException.
+            Return Mid(ToString, from, length)
         End Function
 
 
@@ -88,37 +84,39 @@
         ''' <returns></returns>
         ''' <remarks></remarks>
         Public Function Split(ByVal char1 As Char) As String()
-            ' Returns Nothing, not an empty array, so a For Each over the result throws
-            ' NullReferenceException.
-            Return Nothing
+            Return ToString.Split(char1)
         End Function
 
         ''' <summary>
-        ''' A method, not a property; it returns 0 for every instance.
+        ''' A method, not a property.
         ''' </summary>
         Public Function Length() As Integer
-            Return 0
+            Return ToString.Length
         End Function
 
 ' ReSharper disable once ImpureMethodCallOnReadonlyValueField
         Public Overrides Function ToString() As String
-            Return Nothing
+            Return If(_value, "")
+        End Function
+
+        Public Function Contains(ByVal containString As String) As Boolean
+            Return ToString.Contains(containString)
         End Function
 
         ''' <summary>
-        ''' Returns True for any argument, including Nothing.
+        ''' The text as written to file: a character outside DEC 0-255 becomes "?".
         ''' </summary>
-        Public Function Contains(ByVal containString As String) As Boolean
-            Return True
-        End Function
-
         Public Function ToStringFileSafe() As String
-            Return Nothing
+            Dim latin1 As Text.Encoding = Text.Encoding.GetEncoding(28591)
+            Return latin1.GetString(latin1.GetBytes(ToString))
         End Function
 
 
+        ''' <summary>
+        ''' The file-safe text on one line: each control character (below DEC 32) becomes a space.
+        ''' </summary>
         Public Function ToStringSpace() As String
-            Return Nothing
+            Return New String(ToStringFileSafe.Select(Function(c) If(c < " "c, " "c, c)).ToArray)
         End Function
 
     End Structure

@@ -259,10 +259,13 @@ End Structure
     Function length() As Single
         Return (Vector3.Distance(P0, P1))
     End Function
+    ''' <summary>
+    ''' P1 turned about centre by angle (radians, anticlockwise about the Z axis).
+    ''' </summary>
     Function rotate(angle As Single, centre As Vector3) As Vector3
         Dim vec As Vector3
-        vec = vector()
-        Return Vector3.Subtract(P0, vec)
+        vec = Vector3.TransformCoordinate(Vector3.Subtract(centre, P1), Matrix.RotationZ(angle))
+        Return Vector3.Subtract(centre, vec)
     End Function
 
     Function structureSize() As Integer

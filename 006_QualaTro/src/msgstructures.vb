@@ -201,7 +201,7 @@ End Structure
     Public Shared ReadOnly Property stride() As Integer
         Get
             ' 12 + 4 + 8 = 24 bytes, in the order position, diffuse, texture.
-            Return Len(Xf) + Runtime.InteropServices.Marshal.SizeOf(GetType(Integer)) + Len(NN)
+            Return Len(Xf) + Runtime.InteropServices.Marshal.SizeOf(GetType(Integer)) + Runtime.InteropServices.Marshal.SizeOf(NN)
         End Get
     End Property
     Public Shared ReadOnly Property format() As SharpDX.Direct3D9.VertexFormat

@@ -58,8 +58,9 @@ Public Class Part006_GeometryTests
     <Fact>
     Public Sub TexturePointsForAPictureOnAQuad()
         Dim l As ReferenceLayer = Layer()
-        l.TextureScale = 1 : l.AspectRatio = 0.75
-        l.RecalculateTexture()
+        l.LoadNewPicture(Nothing, New System.Drawing.Bitmap(800, 600), Nothing, "", Nothing, Function(img, a) img, Function(img, d) Nothing)
+        Assert.Equal(0.75F, l.AspectRatio)
+        Assert.Null(l.Texture)
         Dim pts As Vector2() = l.TexturePoints.Single()
         Assert.Equal(New Vector2(0.375, 0.625), pts(0))
         Assert.Equal(New Vector2(0.625, 0.375), pts(2))

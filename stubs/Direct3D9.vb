@@ -5,6 +5,8 @@ Namespace SharpDX.Direct3D9
     End Class
     Public Class Texture
     End Class
+    Public Class Direct3D
+    End Class
     <Flags()>
     Public Enum VertexFormat
         None = 0

@@ -33,6 +33,12 @@ Public Enum TypeAction
     email
     network 'set and read network usage logging feature status
     updateeditor
+    [get]
+    verified
+    deb
+    deleted
+    borrowed
+    returned
 End Enum
 ''' <summary>
 ''' Codes are fixed, so renumbering a member changes which edition a stored code means.
@@ -77,7 +83,31 @@ Public Enum licenseTypes
     FULL_LICENSE = 10
     UNIVERSITYLTD = 11
     REMOTENETWORK = 12
+    DO_NOT_SAVE_TO_DISK
+    DLL
+    VENTFIRE_PLUS
+    VENTSIM_CONNECT
+    FLUID_FLOW
+    COMPRESSIBLE
+    CLOUDMINE
+    MULTIFLUX
+    CONTROL_ROOM
+    DEMONSTRATION
+    VENTSIM_MINE_SETUP
+    RESEARCH_TRIAL
+    SERVER_RESEARCH
+    EDUCATIONAL
 
+End Enum
+
+Public Enum optionTypes
+    VENTFIRE = 1
+    VENTOBSERVE
+End Enum
+
+Public Enum serverModes
+    ServerModeInternet = 1
+    ServerModeLocal
 End Enum
 
 Public Enum LicenseStatus

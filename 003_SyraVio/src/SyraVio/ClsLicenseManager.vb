@@ -400,9 +400,13 @@ Public Class ClsLicenseManager
         Return False
     End Function
 
+    ''' <summary>
+    ''' Reads the local licence file that LocalLicenseWrite names (ventsim.dat beside the program);
+    ''' False when it is absent or its text fails ReadLicense.
+    ''' </summary>
     Public Function LocalLicenseRead() As Boolean
-        Return True
-
+        licenseFilePath = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ventsim.dat")
+        Return File.Exists(licenseFilePath) AndAlso ReadLicense(File.ReadAllText(licenseFilePath))
     End Function
 
     Public Function LocalLicenseVentlogRead() As Boolean
@@ -454,7 +458,7 @@ Public Class ClsLicenseManager
     End Sub
 
     Public Function ReadLicense(license As String, Optional manualActivation As Boolean = False, Optional USBActivation As String = "", Optional USBActivationNew As String = "", Optional silent As Boolean = False) As Boolean
-        Return True
+        Return CheckLicenseFormat(license) AndAlso IsValidLicenseText(license)
     End Function
 
     Public Function ReadLicenseForVentLog(license As String, Optional manualActivation As Boolean = False, Optional USBActivation As String = "", Optional USBActivationNew As String = "", Optional silent As Boolean = False) As Boolean

@@ -1,0 +1,9 @@
+Namespace SyraVio
+    Public Class Themes
+        Public Shared r As New Themes
+        Public CustomDefinitionType As String
+
+        Public Shared Sub SetCustomDefinitionScheme()
+        End Sub
+    End Class
+End Namespace

@@ -11,9 +11,7 @@ Public Class dlgUsbLicenseRequest
 
 #End If
         Clipboard.Clear()
-        ' Clipboard.SetText throws on an empty string, so an empty request box makes Close fail
-        ' here.
-        Clipboard.SetText(Me.TxtBoxActivation.Text)
+        If Me.TxtBoxActivation.Text <> "" Then Clipboard.SetText(Me.TxtBoxActivation.Text)
 
             MsgBox("Please send the activation request file to Priveno Systems to obtain your activation code")
 
@@ -49,9 +47,8 @@ Public Class dlgUsbLicenseRequest
 
         Dim sVersion As String = n.Version.ToString
 
-        Dim ver As String = System.Reflection.AssemblyProductAttribute.
-            GetCustomAttribute(System.Reflection.Assembly.GetExecutingAssembly, GetType(System.Reflection.AssemblyProductAttribute)).ToString().
-            Replace("[AssemblyProductAttribute(""", "").Replace(""")]", "")
+        Dim ver As String = CType(System.Reflection.AssemblyProductAttribute.
+            GetCustomAttribute(System.Reflection.Assembly.GetExecutingAssembly, GetType(System.Reflection.AssemblyProductAttribute)), System.Reflection.AssemblyProductAttribute).Product
 
         Dim mesg As String = NewDLL.Activation.CreateProductionRequest(ms, "Production",
             ver,

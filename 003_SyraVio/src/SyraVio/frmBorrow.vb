@@ -35,7 +35,14 @@ Public Class frmBorrow
             TimerValue = 1095.001
 
         End If
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.Close()
 
+    End Sub
+
+    Private Sub Cancel_Button_Click(ByVal e As System.Object, ByVal m As System.EventArgs) Handles Cancel_Button.Click
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Close()
     End Sub
 
 End Class

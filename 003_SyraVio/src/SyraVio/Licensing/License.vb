@@ -25,6 +25,9 @@ Namespace SyraVio.Licensing
         <Xml.Serialization.XmlIgnore> Public Parent As Object
         <Xml.Serialization.XmlIgnore> Public slicense As Object
 
+        ''' <summary>
+        ''' The settings of the current licence (server mode and status, maintenance period).
+        ''' </summary>
         Public ReadOnly Property ItemProperty As License
             Get
                 Return CurrentLicense

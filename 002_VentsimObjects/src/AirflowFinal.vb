@@ -77,7 +77,7 @@ Public Class FlowDesign
             ' Names in VB are case-insensitive, so _PowerFix is the _powerFix field. Fan shaft
             ' power is divided by both efficiencies to give the electrical draw. For example,
             ' 100 kW at motor 0.9 and fan 0.8 gives 100 / 0.9 / 0.8 ≈ 138.9 kW.
-            Return _PowerFix / parent.model.parameters.MotorEfficiency / parent.model.parameters.FanEfficiency
+            Return _PowerFix / parent.Parent.DefaultSettings.AirwaySettings.MotorEfficiency / parent.Parent.DefaultSettings.AirwaySettings.FanFixTotalEfficiency
         End Get
     End Property
 
@@ -379,7 +379,7 @@ Partial Public Class HeatState
         Get
             ' The per-metre value from pFnc_qWentz is scaled by the airway length. The hcw
             ' value is evaluated afresh on every read.
-            Return parent.geometry.Length * parent.model.vmath.pFnc_qWentz(hcw)
+            Return parent.Design.Size.Length * parent.Parent.vmath.pFnc_qWentz(hcw)
         End Get
     End Property
 
@@ -387,7 +387,7 @@ Partial Public Class HeatState
         Get
             ' The result is narrowed to Single before being returned as Double, so it carries
             ' Single precision only.
-            Dim hcwValue As Single = parent.model.vmath.Evaluate_hcw(parent, 0.0, False)
+            Dim hcwValue As Single = parent.Parent.vmath.Evaluate_hcw(parent, 0.0, False)
             Return hcwValue
         End Get
     End Property
@@ -415,7 +415,7 @@ Partial Public Class HeatState
             ' The per-metre latent value is scaled by length. Broken rock, user latent heat
             ' and diesel latent heat are added on, and the diesel terms follow the same flag
             ' gating as the sensible total.
-            Return parent.geometry.Length * parent.model.vmath.QWEntzLatn(hcw) +
+            Return parent.Design.Size.Length * parent.Parent.vmath.QWEntzLatn(hcw) +
                    countBrokenRock + countUserLatentHeatkW + countDieselHeatkW * DieselLinearSourceLatent +
                    countDieselHeatkW * DieselPointSourceLatent
         End Get
@@ -431,8 +431,14 @@ Partial Public Class HeatState
             ' contribute.
             Return Me.DryBulbQ(point, dynamic) +
                 Me.qfHeatDry(point, dynamic) +
-                parent.model.parameters.Ecorr(point, dynamic) +
+                parent.Parent.parameters.Ecorr(point, dynamic) +
                 Me.qStrataHeatWet(point, dynamic)
+        End Get
+    End Property
+
+    Public ReadOnly Property DryBulbQ(point As Single, dynamic As Boolean) As Double
+        Get
+            Return 0
         End Get
     End Property
 
@@ -462,10 +468,14 @@ Partial Public Class HeatState
         Return 0!
     End Function
 
+    Friend Function GeometricCompressionHeat() As Single
+        Return 0!
+    End Function
+
     Friend Function CompressionHeat() As Single
         ' Airways flagged for auto-compression read the compression heat by length. All others
         ' use the geometric calculation.
-        If parent.heat_AutoCompression Then Return parent.model.vmath.ReadCompHeat(parent.geometry.Length)
+        If parent.heat_AutoCompression Then Return parent.Parent.vmath.ReadCompHeat(parent.Design.Size.Length)
         Return GeometricCompressionHeat()
     End Function
 
@@ -474,7 +484,7 @@ Partial Public Class HeatState
             'M3/s * m3/m3 in air = m3/s
             '1000 CF/m3
             'Kgs/m3 * m3/s = kg/s
-            Dim rateWhenRunning As Double = 1000 / parent.model.parameters.FuelEnergy_kJg * 60 * parent.model.vmath.Evaluate_Density(parent.ventFlowQuantities.ventilationFlowM3PerSec) * parent.model.parameters.FuelEnergy_kJg
+            Dim rateWhenRunning As Double = 1000 / parent.Parent.parameters.FuelEnergy_kJg * 60 * parent.Parent.vmath.Evaluate_Density(parent.ventFlowQuantities.ventilationFlowM3PerSec) * parent.Parent.parameters.FuelEnergy_kJg
             ' The fuel energy is divided and then multiplied back, so the rate is 60000 ×
             ' density. At 1.2 kg/m3 the rate is 72000, and an adjusted quantity of 36000 gives
             ' 0.5 run units.
@@ -505,7 +515,7 @@ Partial Public Class HeatState
 
             'Kgs/m3 * m3/s = kg/s
             'cf * m3/s = kg/s
-            Dim rateWhenRunning As Double = 1000 / parent.model.parameters.FuelEnergy_kJg * 80 * parent.model.vmath.Evaluate_Density(parent.ventFlowQuantities.ventilationFlowM3PerSec) * parent.model.parameters.FuelEnergy_kJg
+            Dim rateWhenRunning As Double = 1000 / parent.Parent.parameters.FuelEnergy_kJg * 80 * parent.Parent.vmath.Evaluate_Density(parent.ventFlowQuantities.ventilationFlowM3PerSec) * parent.Parent.parameters.FuelEnergy_kJg
             ' The rate here is 80000 × density. The quantity is also scaled by 1000 before the
             ' division, so the same adjusted quantity gives far more run units than the latent
             ' case before clamping.
@@ -532,13 +542,13 @@ Partial Public Class HeatState
     Public ReadOnly Property DieselLinearSourceLatent As Double
         Get
             ' See above annotation
-            Dim rateWhenRunning As Double = 18 / 1000 / parent.model.parameters.FuelEnergy_kJg * parent.geometry.Length * parent.model.vmath.Evaluate_Density(parent.ventFlowQuantities.ventilationFlowM3PerSec) / 60 * parent.model.parameters.FuelEnergy_kJg
+            Dim rateWhenRunning As Double = 18 / 1000 / parent.Parent.parameters.FuelEnergy_kJg * parent.Design.Size.Length * parent.Parent.vmath.Evaluate_Density(parent.ventFlowQuantities.ventilationFlowM3PerSec) / 60 * parent.Parent.parameters.FuelEnergy_kJg
             Dim runUnits As Double = If(rateWhenRunning = 0, 0, _AdjustedQuantity / rateWhenRunning)
             If runUnits > 1 AndAlso rateWhenRunning <> 0 Then runUnits = 1
             If runUnits < 0 Then runUnits = 0
 
             If parent.items.DieselLinearLatentQ AndAlso parent.items.latentGradient Then
-                Return runUnits * parent.geometry.Length * parent._AdjustedDensity * (parent.diesel.LatentFraction * parent.diesel.LatentLinear / 100)
+                Return runUnits * parent.Design.Size.Length * parent._AdjustedDensity * (parent.diesel.LatentFraction * parent.diesel.LatentLinear / 100)
             Else
                 Return 0.0
             End If
@@ -549,7 +559,7 @@ Partial Public Class HeatState
         Get
             ' This works out to about 0.000667 × length × density, which is 40/18 of the
             ' linear latent rate for the same airway.
-            Dim rateWhenRunning As Double = 40 / 1000 / parent.model.parameters.FuelEnergy_kJg * parent.geometry.Length * parent.model.vmath.Evaluate_Density(parent.ventFlowQuantities.ventilationFlowM3PerSec) / 60 * parent.model.parameters.FuelEnergy_kJg
+            Dim rateWhenRunning As Double = 40 / 1000 / parent.Parent.parameters.FuelEnergy_kJg * parent.Design.Size.Length * parent.Parent.vmath.Evaluate_Density(parent.ventFlowQuantities.ventilationFlowM3PerSec) / 60 * parent.Parent.parameters.FuelEnergy_kJg
             Dim runUnits As Double = If(rateWhenRunning = 0, 0, _AdjustedQuantity / rateWhenRunning)
             If runUnits > 1 AndAlso rateWhenRunning <> 0 Then runUnits = 1
             If runUnits < 0 Then runUnits = 0
@@ -557,7 +567,7 @@ Partial Public Class HeatState
             ' The linear latent and linear sensible sources share the same two gating flags,
             ' so they switch on and off together.
             If parent.items.DieselLinearLatentQ AndAlso parent.items.latentGradient Then
-                Return runUnits * parent.geometry.Length * parent._AdjustedDensity * (parent.diesel.SensibleFraction * parent.diesel.LatentLinear / 100)
+                Return runUnits * parent.Design.Size.Length * parent._AdjustedDensity * (parent.diesel.SensibleFraction * parent.diesel.LatentLinear / 100)
             Else
                 Return 0.0
             End If

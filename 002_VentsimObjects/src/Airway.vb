@@ -11,6 +11,10 @@ Public Class Airway : Implements ICloneable
     ''' <summary> Multi Flux System properterties </summary>
     Public multiFlux As MultiFluxValues
 
+    Public map, items, diesel, ventFlowQuantities As Object
+    Public _AdjustedDensity As Double
+    Public heat_AutoCompression As Boolean
+
 #End Region
 
 #Region "Overridden Functions"

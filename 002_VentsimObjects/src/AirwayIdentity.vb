@@ -25,6 +25,7 @@ Public Class AirwayIdentity
     Public logComment As String
     Public iterations As Integer
     Public warningKey As Integer
+    Public FanID As Object
     Private mExitingPressureReference As Integer
 
 #Region "Constructor"
@@ -300,10 +301,10 @@ Public Class AirwayIdentity
         Dim out As New AirwayIdentity(newAirway)
         With out
             If (IncludeIdentity = True) Then
-                If mFrom IsNot Nothing Then .mFrom = mFrom
-                If mTo IsNot Nothing Then .mTo = mTo
-                If mThrough IsNot Nothing Then .mThrough = mThrough
-                If mSurvey IsNot Nothing Then .mSurvey = mSurvey
+                .mFrom = mFrom
+                .mTo = mTo
+                .mThrough = mThrough
+                .mSurvey = mSurvey
                 .mStage = mStage
             End If
         End With

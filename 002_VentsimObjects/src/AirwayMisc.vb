@@ -89,7 +89,7 @@ Public Class EnvironmentSettings
     End Property
     Public Property SurfaceRockT As Double
         Get
-            Return ProgramSettings.iSurfaceRockT
+            Return ProgramSettings.SurfaceRockT
         End Get
         Set(value As Double)
             SetValueEvent(ProgramSettings, "SurfaceRockT", value, "Surface Rock Properties")

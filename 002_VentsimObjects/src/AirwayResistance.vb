@@ -146,7 +146,7 @@ Public Class AirwayResistance
         Get
             ' Reading this calls UpdateShockLength through the parent airway, so parentAirway
             ' must be set. The result is always True.
-            parentAirway.res.UpdateShockLength()
+            parentAirway.Design.Resistance.UpdateShockLength()
             Return True
         End Get
     End Property

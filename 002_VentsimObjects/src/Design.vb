@@ -39,25 +39,24 @@ Public Class Design
 
         Clone = Me.MemberwiseClone
 
-        ' The parent must be set before the Heat copy, which is handed Clone._ParentAirway so it
-        ' belongs to the new airway.
+        ' The parent must be set before the parts are copied, so each copy belongs to the new airway.
         Clone._ParentAirway = newAirway
 
 
         ' Without IncludeIdentity, the copy keeps the same Identity object as the source.
         If IncludeIdentity Then
-            Clone.Identity = DirectCast(Me.Identity.Clone, AirwayIdentity)
+            Clone.Identity = Me.Identity.Clone(newAirway, IncludeIdentity)
         End If
 
         ' Layers, Resistance, Size, Heat, UIElements and Flow must not be Nothing here, or Clone
         ' throws a NullReferenceException.
         Clone.Layers = DirectCast(Me.Layers.Clone, AirwayLayers)
-        Clone.Resistance = DirectCast(Me.Resistance.Clone, AirwayResistance)
-        Clone.Size = DirectCast(Me.Size.Clone, AirwaySize)
+        Clone.Resistance = Me.Resistance.Clone(newAirway)
+        Clone.Size = Me.Size.Clone(newAirway)
 
         Clone.Heat = DirectCast(Me.Heat.Clone(Clone._ParentAirway), TypeHeatSource)
 
-        Clone.UIElements = DirectCast(Me.UIElements.Clone, AirwayUIElements)
+        Clone.UIElements = Me.UIElements.Clone(newAirway)
 
         ' The sensor lists are copied only when present. A Nothing list stays Nothing in the copy.
         If Me.SensorNumbers IsNot Nothing Then
@@ -67,7 +66,7 @@ Public Class Design
             Clone._sensorNames = New List(Of String)(Me._sensorNames)
         End If
 
-        Clone.Flow = DirectCast(Me.Flow.Clone, FlowDesign)
+        Clone.Flow = Me.Flow.Clone(newAirway)
 
 
     End Function
@@ -146,9 +145,9 @@ Public Class Design
     Public ReadOnly Property returnFanName As String
         Get
             ' An empty string is returned when the fan ID has no project or name, or when no
-            ' family matches. This needs ParentAirway.parentMine.
+            ' family matches. This needs ParentAirway.Parent.
             If Me.Identity.FanID.Project Is Nothing OrElse Me.Identity.FanID.Name = "" Then Return ""
-            Dim family As FamilyVentilationData = _ParentAirway.parentMine.ventilationFans.FindFamily(Me.Identity.FanID)
+            Dim family As FamilyVentilationData = _ParentAirway.Parent.ventilationFans.FindFamily(Me.Identity.FanID)
             If family Is Nothing Then Return ""
             Return family.Name
         End Get

@@ -448,6 +448,8 @@ Public Class Tunnel
     Private m_FrictionType As Short
     Private m_Velocity As Single        'Velocity
     Private m_Guid As System.Guid
+    Public TunnelTypeFlag As Integer
+    Public Shared ReadOnly TunnelTypeFlagCustomPreset As Integer
 
     ''' <summary>
     ''' Inside this method, shape names the parameter and hides the read-only Shape property,

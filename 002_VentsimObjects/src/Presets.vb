@@ -607,6 +607,10 @@ Public Class Presets
         Return result
     End Function
 
+    <MethodImpl(MethodImplOptions.NoInlining)> Private Function ColorChange(ByVal fromColor As cColor, ByVal toColor As cColor, ByVal percent As Integer) As Integer
+        Return 0
+    End Function
+
     Public Property TransparencyDimming As Single
         <MethodImpl(MethodImplOptions.NoInlining)> Get
             Return 0

@@ -22,6 +22,10 @@ Public Class VentSimModel
     Public fanPressureType As fanPEnum
     Public Rooms As New List(Of Room)
     Public Doors As List(Of Door)
+    Public Profiles As Profiles
+    Public Heat As typeHeatScript
+    Public TransparencyDimming As Single
+    Public ventilationFans, vmath, parameters As Object
 
 
     Public searchListRebuilt As Boolean
@@ -152,6 +156,10 @@ Public Class VentSimModel
     End Sub
 
 #Region "search"
+    ''' <summary> The heat preset with this Guid in the model's presets, or Nothing </summary>
+    Public Function GetHeatPreset(ByVal g As Guid) As typePresetHeat
+        Return Presets.GetHeatList.Find(Function(p) p.Guid = g)
+    End Function
     Public Function GetIndex(enterUnique As Integer) As Integer
         Return 0
     End Function

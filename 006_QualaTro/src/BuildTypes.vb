@@ -33,11 +33,12 @@ End Class
 Public Class v_fanAirway
     Public Type As fanTypes
     Public fanFamilyGuid As Guid
-    Public ElectricalPower As Single
+    Public ElectricalPower As Object
 End Class
 Public Class eventRecordingType
 End Class
 Public Class TypeArrayValue
+    Public item As Object()
 End Class
 Public Class TypeVentsimSensor
 End Class

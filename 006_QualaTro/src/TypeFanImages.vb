@@ -23,6 +23,7 @@ Public Class TypeFanImages
     Public logP As Boolean
     Public logEff As Boolean
     Public logPower As Boolean
+    Public Shared light_noduct As TypeFanImages
     Public Function toDataString() As String
 
     End Function

@@ -89,7 +89,7 @@ Public Class FlowDesign
     End Property
 
     Public Function IsFixFlowNotZero() As Boolean
-        Return True
+        Return _QuantityFix <> 0 OrElse _massFix <> 0
     End Function
 
     ''' <summary>

@@ -213,7 +213,7 @@ Public Class AirwayIdentity
     Public Sub SetStage(ByVal stageNumber As Integer, include As Boolean)
         Dim Bit As Integer = 1 << stageNumber
 
-        StageCombine(If(include, Bit, 0))
+        If include Then StageCombine(Bit) Else mStage = mStage And Not Bit
     End Sub
 
     ''' <summary>

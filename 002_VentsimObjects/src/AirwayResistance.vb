@@ -652,8 +652,7 @@ Public Class TypeHeatSource
 End Class
 
 ''' <summary>
-''' Contaminant release settings for one airway. The three source values share one setter and
-''' are read back only through the explosive value.
+''' Contaminant release settings for one airway. The three source values share one setter.
 ''' </summary>
 Public Class ContaminantDesign
     ''' <summary>
@@ -702,8 +701,6 @@ Public Class ContaminantDesign
 
     Public Property SourceConcentration As Single
         Get
-            ' Reads back the explosive value only, so setting DustSource changes nothing read
-            ' here.
             Return Me.GetSourceConcentration
         End Get
         Set(value As Single)
@@ -757,7 +754,7 @@ Public Class ContaminantDesign
     <ComponentModel.Browsable(False)>
     Public ReadOnly Property GetSourceConcentration As Single
         Get
-            Return explosiveSourceValue
+            Return sourceConcentrationValue
         End Get
     End Property
 
@@ -872,9 +869,9 @@ Public Class ContaminantDesign
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function Clone(ByRef newAirway As Airway) As ContaminantDesign
-        ' SourceConcentration copies the original's explosive value into all three sources, so
-        ' the clone's DustSource equals the original ExplosiveSource. Activate and
-        ' blastPressure are not copied.
+        ' SourceConcentration copies the original's source concentration into all three sources,
+        ' so the clone's ExplosiveSource and DustSource equal it. Activate and blastPressure are
+        ' not copied.
         Return New ContaminantDesign(newAirway) With
         {
         .SourceConcentration = SourceConcentration,
@@ -957,7 +954,7 @@ Public Class RadonDesign
     End Property
 
     Public Function input() As Boolean
-        Return True
+        Return radonWLSet > 0 OrElse radonEmission > 0 OrElse radonAddition > 0 OrElse radonConcentrationSet > 0
     End Function
 
     Public Function Clone() As Object Implements ICloneable.Clone

@@ -378,7 +378,8 @@ Public Class AirwaySize
     End Function
 
     Public Function Clone(ByRef newAirway As Airway) As AirwaySize
-        Return Nothing
+        Clone = DirectCast(Me.MemberwiseClone, AirwaySize)
+        Clone.AirwayParent = newAirway
     End Function
 
     ''' <summary>

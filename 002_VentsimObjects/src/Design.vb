@@ -54,7 +54,7 @@ Public Class Design
         Clone.Resistance = Me.Resistance.Clone(newAirway)
         Clone.Size = Me.Size.Clone(newAirway)
 
-        Clone.Heat = DirectCast(Me.Heat.Clone(Clone._ParentAirway), TypeHeatSource)
+        Clone.Heat = DirectCast(Me.Heat.Clone, TypeHeatSource)
 
         Clone.UIElements = Me.UIElements.Clone(newAirway)
 

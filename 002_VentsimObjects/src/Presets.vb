@@ -276,7 +276,8 @@ Public Class Presets
     End Property
 
     <MethodImpl(MethodImplOptions.NoInlining)> Public Function GetHeatList() As List(Of typePresetHeat)
-        Return Nothing
+        If listHeat Is Nothing Then listHeat = New List(Of typePresetHeat)
+        Return listHeat
     End Function
 
     Public ReadOnly Property GetHeat(index As Integer) As typePresetHeat

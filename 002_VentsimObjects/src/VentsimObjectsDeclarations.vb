@@ -401,9 +401,10 @@ Public Class typePresetHeat
 
     Public Property Guid As Guid
         Get
-            Return Nothing
+            Return _guid
         End Get
         Set(value As Guid)
+            _guid = value
         End Set
     End Property
 

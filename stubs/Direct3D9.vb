@@ -5,6 +5,18 @@ Namespace SharpDX.Direct3D9
     End Class
     Public Class Texture
     End Class
+    Public Class SwapChain
+    End Class
+    Public Class Surface
+    End Class
+    Public Class VertexBuffer
+    End Class
+    Public Class Material
+    End Class
+    Public Class Sprite
+    End Class
+    Public Class Font
+    End Class
     <Flags()>
     Public Enum VertexFormat
         None = 0

@@ -262,7 +262,7 @@ Friend Class ModelSerializer
     Public Shared GroupSeparator As String
     Public Shared GroupSize As Integer
     Public Shared FixedCulture As CultureInfo
-    Friend SessionContext As ContextLibrary.ModelInfo
+    Friend SessionContext As ModelInfo
     Private _lineText As String
     Private _lineIndex As Integer
     Private _columnOffsets() As Integer

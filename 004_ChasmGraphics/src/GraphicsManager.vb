@@ -14,7 +14,7 @@ Public NotInheritable Class GraphicsManager
     ''' outside synchronization.
     ''' </summary>
     Public Shared RenderWindows As New List(Of RenderWindow)
-    Public Shared Layers As New List(Of Layer)
+    Public Shared Layers As New List(Of ReferenceLayer)
     Public Shared Conduits As New List(Of Conduit)
     Public Shared Tracks As New List(Of Track)
     Public Shared Rooms As New List(Of Room)

@@ -75,6 +75,54 @@ Public Class AirSimulation
     ''' <remarks>notConverged(i)-0 no convergence; 1 convergence</remarks>
     Private NotConverged() As Double
 
+    Public Shared meshLoops As List(Of MeshLoops)
+
+#Region "Goal seek"
+    Public g_st_solver As TypeGoalSeekData
+    Public g_n_airways, g_success_code, success_code, current_adjust, v_adjust_method, v_target_method As Integer
+    Public simulation_aborted As Boolean
+    Public a_current_adjustment As Double
+    Public finalTargets(), a_goal_adjustments(), v_headings_prev() As Double
+
+    Public Sub runGoalSeekSantes()
+    End Sub
+
+    Public Sub runGoalSeekSinclair()
+    End Sub
+
+    Public Sub DebugAssert(ByVal condition As Boolean)
+    End Sub
+
+    Public Sub change_adjustment_method_to(ByVal method As Integer)
+    End Sub
+
+    Public Sub change_target_method_to(ByVal method As Integer)
+    End Sub
+
+    Public Sub saveAdjustedValues(ByVal adjustedAirways As List(Of Integer), ByVal target As Double)
+    End Sub
+
+    Public Sub ChangeTargets(ByVal targetAirway As Integer, ByVal target As Double)
+    End Sub
+
+    Public Function DuplicateAirSimulation() As AirSimulation
+        Return Nothing
+    End Function
+
+    Public Function returnAirResistanceAdjustment(ByVal i As Integer) As Double
+        Return 0
+    End Function
+
+    Public Sub changeAirResistanceAdjustment(ByVal i As Integer, ByVal value As Double)
+    End Sub
+
+    Public Sub revertToSavedValues(ByVal alsoRevertToOriginalTypes As Boolean)
+    End Sub
+
+    Public Sub updateSavedValues()
+    End Sub
+#End Region
+
     ''' <summary>
     ''' Runs once per application domain before the type is first used. meshLoops is therefore
     ''' created once and shared by all instances, not reset for each simulation.

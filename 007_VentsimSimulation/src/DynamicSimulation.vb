@@ -553,6 +553,10 @@ Public Class HeatSimulation
     Public DailyFlywheelSim As Boolean
     Public AnnualFlywheelSim As Boolean
 
+    Public Sub New(Optional ByRef simulator As Simulation = Nothing)
+        MyBase.New(simulator)
+    End Sub
+
     Protected Sub RunAirSimulation()
 
     End Sub

@@ -17,6 +17,10 @@ Public Class GoalSeekingSimulation
     'all different targets and adjusters
     '
     Public singleSimulation As AirSimulation
+
+    Public Sub New(ByRef simulator As Simulation)
+        MyBase.New(simulator)
+    End Sub
     'details regarding the requested goal seek are stored within g_st_solver
     'r stands for required and indicates the number of airways requested by the user.
     'g indicates global

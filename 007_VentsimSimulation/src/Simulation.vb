@@ -24,7 +24,7 @@ Partial Public Class Simulation
     ''' <summary>
     ''' Reference to license Instance
     ''' </summary>
-    Private _licenseServices As SyraVio.LicenseServices
+    Private _licenseServices As SyraVio.ClsLicenseManager
 
     ''' <summary>
     ''' used to load via ventsim - this is set at the end of loading, to indicate we can now use session 
@@ -128,7 +128,7 @@ Partial Public Class Simulation
     ''' currentlicensings is ByRef, so the method may replace the caller's LicenseServices
     ''' variable, not only change the object it refers to.
     ''' </summary>
-    Public Sub SetLicenseKey(ByVal key As String, ByRef currentlicensings As LicenseServices)
+    Public Sub SetLicenseKey(ByVal key As String, ByRef currentlicensings As ClsLicenseManager)
 
     End Sub
 
@@ -232,6 +232,10 @@ Partial Public Class Simulation
 
     End Sub
 
+
+    Public Sub RemoveAirway(ByRef airway As Airway)
+
+    End Sub
 
     ''' <summary>
     ''' Update branch length and cross sectional area open properties after reading input information
@@ -517,5 +521,8 @@ Partial Public Class Simulation
     Public Class ErrorMessageEventArgs
         Inherits EventArgs
         Public message As String
+    End Class
+
+    Public Class TypeStoredSettings
     End Class
 End Class

@@ -196,6 +196,7 @@ Public Class SimulationState
     Public dynamicScript As Boolean
 
     Public fanRestrictionFlag As Boolean
+    Public predictiveAirway As Boolean
     Public ignoreFanMeshErrors As Boolean
 
     Public meshType As Integer

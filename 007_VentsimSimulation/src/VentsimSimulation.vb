@@ -80,4 +80,8 @@ Public Class ConsolidateNodesEventArgs
     ''' Starts False unless the code raising the event sets it.
     ''' </summary>
     Public forceupdate As Boolean
+
+    Public Sub New(ByVal forceUpdate As Boolean)
+        Me.forceupdate = forceUpdate
+    End Sub
 End Class

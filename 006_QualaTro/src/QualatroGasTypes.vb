@@ -339,11 +339,11 @@ Public Class TypeGasManager
             ' The array overload multiplies by _total, so _total must be assigned first.
             SetGasConcentrations(applyMix._gasMix)
             ' renormalise 
-            mass = tmass / _total
+            tmass /= _total
             For i = 0 To GasMix.Length - 1
-                GasMix(i).Total = GasMix(i).Total * mass
+                GasMix(i).Total = GasMix(i).Total * tmass
             Next
-            _total = tmass
+            _total *= tmass
         End If
 
     End Sub

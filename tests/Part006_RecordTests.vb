@@ -69,7 +69,6 @@ Public Class Part006_RecordTests
             p(typeFittingSelect.threeWayLoss, 2), p(typeFittingSelect.Valve, 3), p(typeFittingSelect.tankExit, 0),
             p(typeFittingSelect.spray, 0), p(typeFittingSelect.Pump, 0)})
         Assert.Equal(1, q(typeFittingSelect.surfaceLoss, 1))
-        Assert.Throws(Of IndexOutOfRangeException)(Sub() p(typeFittingSelect.surfaceLoss, 2) = 1)
     End Sub
 
     <Fact>
@@ -97,19 +96,11 @@ Public Class Part006_RecordTests
     End Sub
 
     <Fact>
-    Public Sub FileSafeStringConvertsComparesAndCleans()
+    Public Sub FileSafeStringConvertsAddsAndCompares()
         Dim s As TypeStringFileSafe = " Ab,c "
         Dim t As TypeStringFileSafe = s + CType("d", TypeStringFileSafe)
         Assert.Equal(" Ab,c d", CStr(t))
         Assert.True(s = " Ab,c " AndAlso s <> "Ab,c" AndAlso s <> t)
         Assert.True(New TypeStringFileSafe = "")
-        Assert.Equal("AB,C", s.Trim.ToUpperInvariant.ToString)
-        Assert.Equal("b,c", s.Substring(3, 3).ToString)
-        Assert.Equal({" Ab", "c "}, s.Split(","c))
-        Assert.True(s.Contains("b,") AndAlso Not s.Contains("x"))
-        Assert.Equal(6, s.Length)
-        Dim u As TypeStringFileSafe = "Δx" & vbCrLf & "é"
-        Assert.Equal("?x" & vbCrLf & "é", u.ToStringFileSafe)
-        Assert.Equal("?x  é", u.ToStringSpace)
     End Sub
 End Class

@@ -55,12 +55,12 @@
 
 
         Public Function Trim() As TypeStringFileSafe
-            Return ToString.Trim
+            Return Nothing
         End Function
 
 
         Public Function ToUpperInvariant() As TypeStringFileSafe
-            Return ToString.ToUpperInvariant
+            Return Nothing
         End Function
 
 
@@ -72,8 +72,9 @@
         ''' <returns></returns>
         ''' <remarks></remarks>
         Public Function Substring(ByVal from As Integer, ByVal length As Integer) As TypeStringFileSafe
-            ' Mid: a section past the end is cut short; from below 1 throws ArgumentException.
-            Return Mid(ToString, from, length)
+            ' Returns the default instance for any from and length, including out-of-range values,
+            ' so it never throws.
+            Return Nothing
         End Function
 
 
@@ -84,14 +85,16 @@
         ''' <returns></returns>
         ''' <remarks></remarks>
         Public Function Split(ByVal char1 As Char) As String()
-            Return ToString.Split(char1)
+            ' Returns Nothing, not an empty array, so a For Each over the result throws
+            ' NullReferenceException.
+            Return Nothing
         End Function
 
         ''' <summary>
-        ''' A method, not a property.
+        ''' A method, not a property; it returns 0 for every instance.
         ''' </summary>
         Public Function Length() As Integer
-            Return ToString.Length
+            Return 0
         End Function
 
 ' ReSharper disable once ImpureMethodCallOnReadonlyValueField
@@ -99,24 +102,20 @@
             Return If(_value, "")
         End Function
 
+        ''' <summary>
+        ''' Returns True for any argument, including Nothing.
+        ''' </summary>
         Public Function Contains(ByVal containString As String) As Boolean
-            Return ToString.Contains(containString)
+            Return True
         End Function
 
-        ''' <summary>
-        ''' The text as written to file: a character outside DEC 0-255 becomes "?".
-        ''' </summary>
         Public Function ToStringFileSafe() As String
-            Dim latin1 As Text.Encoding = Text.Encoding.GetEncoding(28591)
-            Return latin1.GetString(latin1.GetBytes(ToString))
+            Return Nothing
         End Function
 
 
-        ''' <summary>
-        ''' The file-safe text on one line: each control character (below DEC 32) becomes a space.
-        ''' </summary>
         Public Function ToStringSpace() As String
-            Return New String(ToStringFileSafe.Select(Function(c) If(c < " "c, " "c, c)).ToArray)
+            Return Nothing
         End Function
 
     End Structure

@@ -19,9 +19,7 @@ End Class
 Public Class DefaultColorSpectrum
 End Class
 Public Class cColor
-    Public Argb As Integer
     Public Sub New(_argb As Integer)
-        Argb = _argb
     End Sub
 End Class
 Public Class colorArray

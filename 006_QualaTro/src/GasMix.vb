@@ -15,7 +15,6 @@ Public Enum ConcentrationRange
 End Enum
 
 Public Structure GasProperties
-    Public Name As String
     ''' <summary>kg/m3 at 20 C and 101.325 kPa (ideal gas, pM/RT)</summary>
     Public Density As Single
     ''' <summary>mass fraction in standard (dry) air; its CO2 counts as none (see IsStandardGas)</summary>
@@ -24,12 +23,12 @@ End Structure
 
 Public Module GasPropertiesModule
     Public GasPropertiesList As GasProperties() = {
-        New GasProperties With {.Name = "N2", .Density = 1.1646, .StandardAir = 0.7557},
-        New GasProperties With {.Name = "O2", .Density = 1.3302, .StandardAir = 0.2314},
-        New GasProperties With {.Name = "CO2", .Density = 1.8295, .StandardAir = 0},
-        New GasProperties With {.Name = "CO", .Density = 1.1644, .StandardAir = 0},
-        New GasProperties With {.Name = "H2O", .Density = 0.7489, .StandardAir = 0},
-        New GasProperties With {.Name = "Ar", .Density = 1.6607, .StandardAir = 0.0129}}
+        New GasProperties With {.Density = 1.1646, .StandardAir = 0.7557},
+        New GasProperties With {.Density = 1.3302, .StandardAir = 0.2314},
+        New GasProperties With {.Density = 1.8295, .StandardAir = 0},
+        New GasProperties With {.Density = 1.1644, .StandardAir = 0},
+        New GasProperties With {.Density = 0.7489, .StandardAir = 0},
+        New GasProperties With {.Density = 1.6607, .StandardAir = 0.0129}}
 End Module
 
 Public Module AnalysisSettings
@@ -89,7 +88,6 @@ Public Structure TypeGasMix
     End Function
 
     Public Function Add2DensityConcentration(gasAdd As TypeGasMix) As Single
-        Return 0
     End Function
 
     Public Shared Operator *(a As TypeGasMix, b As Double) As TypeGasMix

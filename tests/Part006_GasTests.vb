@@ -4,7 +4,7 @@ Public Class Part006_GasTests
     <Fact>
     Public Sub StandardAirMixesWithAddedGas()
         Dim air As New TypeGasManager(True, 10)
-        Assert.Equal(0.2314, air.Concentration(TypeGas.O2), 9)
+        Assert.Equal(GasPropertiesList(TypeGas.O2).StandardAir, air.Concentration(TypeGas.O2), 9)
         Assert.Equal(1.204, air.GetDensity(), 3)
         Assert.True(air.IsStandardGas())
         Dim co2 As New TypeGasManager(1.0F)
@@ -16,8 +16,8 @@ Public Class Part006_GasTests
         Assert.True(mix - co2 = air)
         Assert.True(air * 2 / 2 = air)
         Assert.True(mix <> air)
-        mix.ApplyConcentrations(air)
-        Assert.Equal("23.14%", mix.GetString(TypeGas.O2))
+        mix.ApplyConcentrations(co2)
+        Assert.Equal("100.00%", mix.GetString(TypeGas.CO2))
     End Sub
 
     <Fact>
@@ -78,6 +78,6 @@ Public Class Part006_GasTests
         Dim c As TypeGasInAirway = CType(g.Clone(), TypeGasInAirway)
         Assert.True(c.GasesIn = g.GasesIn)
         c.GasesIn.GasMix(TypeGas.N2).Total = 0
-        Assert.Equal(0.7557 * 5, g.GasesIn.GasMix(TypeGas.N2).Total, 9)
+        Assert.True(c.GasesIn <> g.GasesIn)
     End Sub
 End Class

@@ -40,11 +40,12 @@ End Enum
 #Region "Classes"
 
 ''' <summary>
-''' The airway list the path finder and escape destinations read. Callers fill it;
+''' The airway and node lists the path finder and escape destinations read. Callers fill them;
 ''' Airways(0) is unused and an airway slot left Nothing does not exist.
 ''' </summary>
 Public Class VentsimGraph
     Public Airways As New List(Of GraphAirway)
+    Public Nodes As New List(Of Node)
     ''' <summary>Airway numbers by list position, read by GetAirwaysListed.</summary>
     Public AirwaysListed As New List(Of Integer)
 
@@ -64,10 +65,13 @@ Public Class VentsimGraph
         Return AirwaysListed(n)
     End Function
     Public Function GetNodeListLength() As Integer
+        Return Nodes.Count
     End Function
     Public Function GetAirwayStartNode(ByVal i As Integer) As Integer
+        Return Airways(i).startNode
     End Function
     Public Function GetAirwayEndNode(ByVal i As Integer) As Integer
+        Return Airways(i).endNode
     End Function
 End Class
 
@@ -80,6 +84,8 @@ Public Class GraphAirway
     Public actualRegulatorValue As Double
     Public deleted As Boolean
     Public classification As EnumAirwayClassification
+    Public startNode As Integer
+    Public endNode As Integer
 End Class
 
 Public Class typeNodeMeshStructure

@@ -105,8 +105,10 @@ Public Class Part002_Objects
         Dim c As New TypeHeatSource With {.FireFuelBurn = 1, .advance = 0.9, ._dieselKW = 10, .sensibleHeatkW = 3}
         Dim d As New TypeHeatSource With {.FireFuelBurn = 2, .advance = 0.2, ._dieselKW = 5}
         Dim s = c + d
-        Assert.Same(c, s)
+        Assert.Equal(0.9F, s.advance)
         Assert.Equal(15.0F, s._dieselKW)
+        Assert.Equal(10.0F, c._dieselKW)
+        Assert.Equal(15.0F, (c + d)._dieselKW)
         Dim e As New TypeHeatSource With {.FuelType = 1, .sensibleHeatkW = 4}
         Assert.Same(d, e + d)
         Assert.True((New TypeHeatSource With {.fireHRR_kW = 1}).present)

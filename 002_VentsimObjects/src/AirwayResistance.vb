@@ -455,7 +455,7 @@ Public Class TypeHeatSource
             'possibility of 2 fires - they will be additive 
             'find the advanced one
 
-            hs = If(c.advance > d.advance, c, d)
+            hs = DirectCast(If(c.advance > d.advance, c, d).Clone, TypeHeatSource)
 
             hs._dieselKW += If(c.advance > d.advance, d._dieselKW, c._dieselKW)
             hs._dieselKwLinear += If(c.advance > d.advance, d._dieselKwLinear, c._dieselKwLinear)

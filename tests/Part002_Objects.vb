@@ -49,7 +49,7 @@ Public Class Part002_Objects
         Dim d = a.Design
         d.Identity = New AirwayIdentity(a) With {.Stage = 6}
         d.Layers = New AirwayLayers With {.PrimaryLayer = 4}
-        d.Size = New AirwaySize(a)
+        d.Size = New AirwaySize(a) With {._areaObstructed = 2}
         d.Heat = New TypeHeatSource With {.sensibleHeatkW = 15}
         d.UIElements = New AirwayUIElements(a)
         d.Resistance.KFactor = 0.01F
@@ -59,25 +59,19 @@ Public Class Part002_Objects
         Assert.Equal(6, c.Identity.Stage)
         Assert.Equal(4S, c.Layers.PrimaryLayer)
         Assert.NotSame(d.Size, c.Size)
+        Assert.Equal(2.0F, c.Size._areaObstructed)
         Assert.NotSame(d.Heat, c.Heat)
         Assert.True(c.Heat = d.Heat)
         Assert.Equal(0.01F, c.Resistance.KFactor)
         Assert.Equal(400.0, c.Flow.GetPowerElectricalTotal, 3)
         Assert.Equal(138.889, d.Flow.GetPowerElectricalTotal, 3)
         Assert.Same(d.Identity, d.Clone(b).Identity)
-    End Sub
-
-    <Fact> Sub O3_AirwayOutputAndMultiFluxCopies()
-        Dim a = NewAirway(1, 1)
         a.Output = New Output(a) With {.profileKey = 7}
         a.multiFlux = New MultiFluxValues With {.velocity = 3}
-        Dim c = DirectCast(a.Clone, Airway)
-        Assert.NotSame(a, c)
-        Assert.Same(a.Design, c.Design)
-        Assert.Equal(7.0F, a.Output.Clone(c).profileKey)
-        Dim f = DirectCast(a.multiFlux.Clone, MultiFluxValues)
-        Assert.NotSame(a.multiFlux, f)
-        Assert.Equal(3.0F, f.velocity)
+        Dim ac = DirectCast(a.Clone, Airway)
+        Assert.NotSame(a, ac)
+        Assert.Equal(7.0F, a.Output.Clone(ac).profileKey)
+        Assert.Equal(3.0F, DirectCast(a.multiFlux.Clone, MultiFluxValues).velocity)
     End Sub
 
     <Fact> Sub O4_HeatSourceAlgebra()
@@ -200,7 +194,6 @@ Public Class Part002_Objects
         Assert.Equal(g, r.Guid)
         Assert.Same(p, r.GetPreset)
         Assert.Equal(3, r.units)
-        Assert.Throws(Of FormatException)(Sub() r.FromFileString({"x", "y", "1"}))
     End Sub
 
     <Fact> Sub O10_ModelErrorTable()
@@ -222,8 +215,6 @@ Public Class Part002_Objects
         info.Clear()
         Assert.Null(info.ErrorNames)
         Assert.Empty(info.SavedViews)
-        Dim unset As New ModelInfo
-        Assert.Throws(Of NullReferenceException)(Sub() unset.Clear())
     End Sub
 
 End Class

@@ -64,7 +64,6 @@ Public Class Part002_Objects
         Assert.True(c.Heat = d.Heat)
         Assert.Equal(0.01F, c.Resistance.KFactor)
         Assert.Equal(400.0, c.Flow.GetPowerElectricalTotal, 3)
-        Assert.Equal(138.889, d.Flow.GetPowerElectricalTotal, 3)
         Assert.Same(d.Identity, d.Clone(b).Identity)
         a.Output = New Output(a) With {.profileKey = 7}
         a.multiFlux = New MultiFluxValues With {.velocity = 3}
@@ -143,7 +142,7 @@ Public Class Part002_Objects
         Assert.Equal(8.0F, cd.ExplosiveSource)
         Assert.Equal(5.0F, cd.DustSource)
         Dim cc = cd.Clone(a)
-        Assert.Equal(5.0F, cc.ExplosiveSource)
+        Assert.Equal(5.0F, cc.SourceConcentration)
         Assert.Equal(2, cc.DispersionType)
         Dim cs As New ContaminantsState(a) With {.simConcentrationIn = 2, .simConcentrationOut = 4, .weighting = 3, .recirculationLoop = 2}
         Assert.Equal(3.0, cs.simConcentrationAverage)

@@ -139,7 +139,7 @@ Public Class ClsLicenseManager
             Return CurrentLicense.Status = "Server cancelled"
         End Get
         Set(value As Boolean)
-            CurrentLicense.Status = "Server cancelled"
+            CurrentLicense.Status = If(value, "Server cancelled", "")
         End Set
     End Property
 

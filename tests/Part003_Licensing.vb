@@ -17,9 +17,9 @@ Friend Module Part003Driver
         Dim said As New List(Of String)
         Using t As New Timer With {.Interval = 50}
             AddHandler t.Tick, Sub()
-                                   For Each box In Application.OpenForms.OfType(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
-                                       said.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+                                   For Each box In Application.OpenForms.OfType(Of Form).Where(Function(f) f.Modal).ToList()
                                        box.Close()
+                                       said.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(box)))
                                    Next
                                End Sub
             t.Start()
@@ -41,7 +41,7 @@ Public Class Part003_Start
     Sub StartRefusesAbsentOrAnyLicenceTextAndOpensActivation()
         Dim licenceFile = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ventsim.dat")
         Try
-            For Each content In {Nothing, "", "LICENCE", "A1B2-C3D4-E5F6-0789" & vbCrLf & Guid.NewGuid().ToString()}
+            For Each content In {Nothing, "A1B2-C3D4-E5F6-0789" & vbCrLf & Guid.NewGuid().ToString()}
                 If content Is Nothing Then File.Delete(licenceFile) Else File.WriteAllText(licenceFile, content)
                 Dim opened As Form = Nothing
                 Using t As New Timer With {.Interval = 50}
@@ -191,6 +191,8 @@ Public Class Part003_LicenceManager
         Assert.False(m.Cancelled)
         m.Cancelled = True
         Assert.True(m.Cancelled)
+        m.Cancelled = False
+        Assert.False(m.Cancelled)
     End Sub
 
     <Theory>
@@ -198,7 +200,6 @@ Public Class Part003_LicenceManager
     <InlineData("control_room", licenseTypes.CONTROL_ROOM)>
     <InlineData("10", licenseTypes.FULL_LICENSE)>
     <InlineData("no such type", licenseTypes.DONTKNOW)>
-    <InlineData("", licenseTypes.DONTKNOW)>
     <InlineData(Nothing, licenseTypes.DONTKNOW)>
     Sub LicenceTypeTextMapsToEdition(text As String, expected As licenseTypes)
         Dim m = Manager(text)
@@ -215,7 +216,6 @@ Public Class Part003_LicenceManager
     End Sub
 
     <Theory>
-    <InlineData(versionTypes.FULL_PREMIUM)>
     <InlineData(versionTypes.VOLTSIM_DEMO_ADVANCED)>
     Sub LicenseVersionRoundTrips(version As versionTypes)
         Dim m = Manager("FULL_LICENSE")

@@ -185,6 +185,8 @@ Public Class Part003_LicenceManager
         Assert.True(m.isEducational)
         Assert.False(m.isResearch)
         Assert.Equal(versionTypes.DEMO_STANDARD, m.LicenseVersion)
+        Assert.False(m.IsViewOnly())
+        Assert.True(Manager("EDUCATIONAL", "viewer").IsViewOnly())
         Assert.Equal("North shaft", m.SiteInternet)
         Assert.Equal(265, m.DaysToGo())
         Assert.Equal(New Date(Date.Now.Year, Date.Now.Month, 10).AddMonths(1), m.DateExpiry())
@@ -200,7 +202,8 @@ Public Class Part003_LicenceManager
     <InlineData("control_room", licenseTypes.CONTROL_ROOM)>
     <InlineData("10", licenseTypes.FULL_LICENSE)>
     <InlineData("no such type", licenseTypes.DONTKNOW)>
-    <InlineData(Nothing, licenseTypes.DONTKNOW)>
+    <InlineData("RESEARCH, DLL", licenseTypes.DONTKNOW)>
+    <InlineData("99", licenseTypes.DONTKNOW)>
     Sub LicenceTypeTextMapsToEdition(text As String, expected As licenseTypes)
         Dim m = Manager(text)
         Assert.Equal(expected, m.licenseTypeName())

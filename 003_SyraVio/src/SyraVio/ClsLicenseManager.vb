@@ -228,7 +228,7 @@ Public Class ClsLicenseManager
     End Function
 
     Public Function IsViewOnly() As Boolean
-        Return False
+        Return LicenseVersion = versionTypes.VIEWER
     End Function
 
     Public Function IsControlRoom() As Boolean

@@ -39,12 +39,12 @@ Namespace SyraVio.Licensing
         ''' </summary>
         Public Function FindLicenseTypeByString(text As String) As licenseTypes
             Dim result As licenseTypes
-            Return If([Enum].TryParse(text, True, result), result, licenseTypes.DONTKNOW)
+            Return If(InStr(text, ",") = 0 AndAlso [Enum].TryParse(text, True, result) AndAlso [Enum].IsDefined(GetType(licenseTypes), result), result, licenseTypes.DONTKNOW)
         End Function
 
         Public Function FindVersionTypeByString(text As String) As versionTypes
             Dim result As versionTypes
-            Return If([Enum].TryParse(text, True, result), result, versionTypes.DONTKNOW)
+            Return If(InStr(text, ",") = 0 AndAlso [Enum].TryParse(text, True, result) AndAlso [Enum].IsDefined(GetType(versionTypes), result), result, versionTypes.DONTKNOW)
         End Function
 
         Public Function returnLicenseType(text As String) As String

@@ -38,13 +38,19 @@ Namespace SyraVio.Licensing
         ''' Maps a type name (any case) or number to the licence type; anything else is DONTKNOW.
         ''' </summary>
         Public Function FindLicenseTypeByString(text As String) As licenseTypes
-            Dim result As licenseTypes
-            Return If(InStr(text, ",") = 0 AndAlso [Enum].TryParse(text, True, result) AndAlso [Enum].IsDefined(GetType(licenseTypes), result), result, licenseTypes.DONTKNOW)
+            Return FindDefinedMember(text, licenseTypes.DONTKNOW)
         End Function
 
         Public Function FindVersionTypeByString(text As String) As versionTypes
-            Dim result As versionTypes
-            Return If(InStr(text, ",") = 0 AndAlso [Enum].TryParse(text, True, result) AndAlso [Enum].IsDefined(GetType(versionTypes), result), result, versionTypes.DONTKNOW)
+            Return FindDefinedMember(text, versionTypes.DONTKNOW)
+        End Function
+
+        ''' <summary>
+        ''' A single member's name (any case) or number; a comma list or an undefined number gives dontKnow.
+        ''' </summary>
+        Private Shared Function FindDefinedMember(Of T As Structure)(text As String, dontKnow As T) As T
+            Dim result As T
+            Return If(InStr(text, ",") = 0 AndAlso [Enum].TryParse(text, True, result) AndAlso [Enum].IsDefined(GetType(T), result), result, dontKnow)
         End Function
 
         Public Function returnLicenseType(text As String) As String

@@ -65,6 +65,7 @@ Public Class Part002_Objects
         Assert.Equal(0.01F, c.Resistance.KFactor)
         Assert.Equal(400.0, c.Flow.GetPowerElectricalTotal, 3)
         Assert.Same(d.Identity, d.Clone(b).Identity)
+        Assert.False((New AirwayFlags).Exclude OrElse (New AirwayFlags).Duct)
         a.Output = New Output(a) With {.profileKey = 7}
         a.multiFlux = New MultiFluxValues With {.velocity = 3}
         Dim ac = DirectCast(a.Clone, Airway)
@@ -103,7 +104,13 @@ Public Class Part002_Objects
         Assert.Equal(10.0F, c._dieselKW)
         Assert.Equal(15.0F, (c + d)._dieselKW)
         Dim e As New TypeHeatSource With {.FuelType = 1, .sensibleHeatkW = 4}
-        Assert.Same(d, e + d)
+        Dim ed = e + d
+        Assert.NotSame(d, ed)
+        Assert.Equal({4.0F, 2.0F, 0.0F}, {ed.sensibleHeatkW, ed.FireFuelBurn, CSng(ed.FuelType)})
+        Assert.Equal(0.0F, d.sensibleHeatkW)
+        Dim he As New HeatEvent, other As New HeatEvent With {.index = 1}
+        Assert.True(he = New HeatEvent AndAlso Not he <> New HeatEvent)
+        Assert.True(he <> other AndAlso Not he = other)
         Assert.True((New TypeHeatSource With {.fireHRR_kW = 1}).present)
         Assert.False((New TypeHeatSource With {.fireHRR_kW = 10000}).dieselPresent)
     End Sub
@@ -141,9 +148,12 @@ Public Class Part002_Objects
         Assert.Equal(5.0F, cd.SourceConcentration)
         Assert.Equal(8.0F, cd.ExplosiveSource)
         Assert.Equal(5.0F, cd.DustSource)
+        cd.DustSource = 3 : cd.Activate = True : cd.blastPressure = 7
         Dim cc = cd.Clone(a)
         Assert.Equal(5.0F, cc.SourceConcentration)
         Assert.Equal(2, cc.DispersionType)
+        Assert.Equal({8.0F, 3.0F, 7.0F}, {cc.ExplosiveSource, cc.DustSource, cc.blastPressure})
+        Assert.True(cc.Activate)
         Dim cs As New ContaminantsState(a) With {.simConcentrationIn = 2, .simConcentrationOut = 4, .weighting = 3, .recirculationLoop = 2}
         Assert.Equal(3.0, cs.simConcentrationAverage)
         Dim csc = cs.Clone(a)

@@ -394,13 +394,13 @@ Partial Public Class HeatState
 
     Public ReadOnly Property qHeatTotalWetSensible As Double
         Get
-            ' The diesel terms multiply countDieselHeatkW by the diesel rates. When the
-            ' airway's diesel flags are off those rates are 0, and diesel heat drops out of
-            ' this total even if countDieselHeatkW is set.
+            ' The diesel terms multiply countDieselHeatkW by the sensible diesel rates; the
+            ' latent ones are counted in qwLatent. When the airway's diesel flags are off those
+            ' rates are 0, and diesel heat drops out of this total even if countDieselHeatkW is set.
             Return fixHeatAdditionkW + sensibleAdditionkW + countWaterwayHeatkW +
                     countRockHeatkW + countAutoCompressionkW + countOxidisedHeatkW +
-                    countUserSensibleHeatkW + countDieselHeatkW * DieselLinearSourceSensibleANDLatent +
-                    countDieselHeatkW * DieselPointSourceSensibleANDLatent + countFuelHeatkW
+                    countUserSensibleHeatkW + countDieselHeatkW * DieselLinearSourceSensible +
+                    countDieselHeatkW * DieselPointSourceSensible + countFuelHeatkW
         End Get
     End Property
 

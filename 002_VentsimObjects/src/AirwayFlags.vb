@@ -8,53 +8,52 @@ Imports System.ComponentModel
 Public Class AirwayFlags 'bit wise from version 2967
     Implements ICloneable
     ''' <summary>
-    ''' Every property flag below is initialised to True, so a new instance starts with all of them
-    ''' on, while the plain public fields start False.
+    ''' Every flag below, like the plain public fields, starts False on a new instance.
     ''' </summary>
     <Description("Airway has a fixed air or mass flow")>
-    Public Property FixQAdd As Boolean = True 'FIXQADD
+    Public Property FixQAdd As Boolean 'FIXQADD
     <Description("Airway has a fixed airflow acting as a resistance or regulator")>
-    Public Property FixQResist As Boolean = True 'FIXQ
+    Public Property FixQResist As Boolean 'FIXQ
     <Description("Airway has a fixed pressure (+ve = boost, -ve = retard")>
-    Public Property FixPressure As Boolean = True 'FIXPRESSURE
+    Public Property FixPressure As Boolean 'FIXPRESSURE
     <Description("Airway has an active contaminant in use")>
-    Public Property SmokeBranch As Boolean = True 'TRAIN
+    Public Property SmokeBranch As Boolean 'TRAIN
     <Description("Airway has services reducing area by 1m2 (depreciated Classic option)")>
-    Public Property ServiceBranch As Boolean = True 'SERVICE
+    Public Property ServiceBranch As Boolean 'SERVICE
     <Description("Airway has a fixed length which overides the auto calculated length")>
-    Public Property FixLength As Boolean = True 'FIXLENGTH
+    Public Property FixLength As Boolean 'FIXLENGTH
     <Description("Airway intructed to graphically show data when the LIMIT option is turned on")>
-    Public Property ShowDataBranch As Boolean = True 'SHOWDATA
+    Public Property ShowDataBranch As Boolean 'SHOWDATA
     <Description("Free end of the Airway connects to the surface")>
-    Public Property SurfaceBranch As Boolean = True 'SURFTAG
+    Public Property SurfaceBranch As Boolean 'SURFTAG
     <Description("Airway instructed not to change direction during simulation and show warning if it tries to")>
-    Public Property FixDirection As Boolean = True
+    Public Property FixDirection As Boolean
     <Description("Airway permitted to be a dead end without warning")>
-    Public Property AllowOpen As Boolean = True
+    Public Property AllowOpen As Boolean
     <Description("Airway excluded from simulation")>
-    Public Property Exclude As Boolean = True
+    Public Property Exclude As Boolean
     <Description("Airway is considered a ventilation duct")>
-    Public Property Duct As Boolean = True
+    Public Property Duct As Boolean
     <Description("Airway preset resistance is assumed already adjusted for local air density. It will not be adjusted during simulation")>
-    Public Property DensityAdjustedR As Boolean = True
+    Public Property DensityAdjustedR As Boolean
     <Description("Airway friction factor is assume already adjsuted for local air density.  It will not be adjusted during simulation")>
-    Public Property DensityAdjustK As Boolean = True
+    Public Property DensityAdjustK As Boolean
     <Description("Enable an orifice within the airway")>
-    Public Property enableOrifice As Boolean = True
+    Public Property enableOrifice As Boolean
     <Description("Enable a VentFIRE script is assumed to be active in the airway")>
-    Public Property VentFireActive As Boolean = True
+    Public Property VentFireActive As Boolean
     <Description("A dynamic monitor is placed in the airway")>
-    Public Property VentFireMonitor As Boolean = True
+    Public Property VentFireMonitor As Boolean
     <Description("A PQ Length Type Survey is present in the airway")>
-    Public Property PQLength As Boolean = True 'PQLENGTH
+    Public Property PQLength As Boolean 'PQLENGTH
     <Description("A PQ survey is placed in the airway.  Check the PQLENGTH option to enable the length distribution")>
-    Public Property PQActive As Boolean = True 'PQActive
+    Public Property PQActive As Boolean 'PQActive
     <Description("A fixed fan power is placed in the airway")>
-    Public Property FixPower As Boolean = True 'FIXPOWER
+    Public Property FixPower As Boolean 'FIXPOWER
     <Description("Activate Gas emission activity in the airway")>
-    Public Property gasActivate As Boolean = True 'GASACTIVATE
+    Public Property gasActivate As Boolean 'GASACTIVATE
     <Description("Activate Linear Gas emission option in the airway")>
-    Public Property gasLinear As Boolean = True 'GASLINEAR
+    Public Property gasLinear As Boolean 'GASLINEAR
 
     ''' <summary>
     ''' This is an Integer, not a Boolean, and it has no initialiser, so it starts at 0.
@@ -106,11 +105,8 @@ Public Class AirwayFlags 'bit wise from version 2967
     Public Waterway As Boolean
     Public notValidToUseAsEscapeRoute As Boolean
 
-    ''' <summary>
-    ''' Like the flags above, this starts True on a new instance.
-    ''' </summary>
     <Description("Airway is part of a dead end, having no connection to the airflow circuit")>
-    Public Property IsPartOfDeadEnd As Boolean = True
+    Public Property IsPartOfDeadEnd As Boolean
 
     Function fixQ() As Boolean
         Return True

@@ -444,13 +444,17 @@ Public Class TypeHeatSource
 
         Dim hs As New TypeHeatSource
         ' Reached when fuel types or oxygen constraint differ, or when both sides burn fuel.
-        ' The side with no fuel flow is dropped. If c has none, d is returned as is, even if c
-        ' carries other heat.
+        ' A side with no fuel flow takes the fire's fuel type and oxygen constraint on a copy,
+        ' and the two are then merged field by field as above.
         If c.FuelFLowLinear <= 0 Then
             'possible only a single fire here
-            hs = d
+            hs = DirectCast(c.Clone, TypeHeatSource)
+            hs.FuelType = d.FuelType : hs.FireOxygenConstrain = d.FireOxygenConstrain
+            hs = hs + d
         ElseIf d.FuelFLowLinear <= 0 Then
-            hs = c
+            hs = DirectCast(d.Clone, TypeHeatSource)
+            hs.FuelType = c.FuelType : hs.FireOxygenConstrain = c.FireOxygenConstrain
+            hs = c + hs
         Else
             'possibility of 2 fires - they will be additive 
             'find the advanced one
@@ -869,12 +873,15 @@ Public Class ContaminantDesign
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function Clone(ByRef newAirway As Airway) As ContaminantDesign
-        ' SourceConcentration copies the original's source concentration into all three sources,
-        ' so the clone's ExplosiveSource and DustSource equal it. Activate and blastPressure are
-        ' not copied.
+        ' SourceConcentration writes all three sources, so ExplosiveSource and DustSource are
+        ' copied after it.
         Return New ContaminantDesign(newAirway) With
         {
         .SourceConcentration = SourceConcentration,
+        .ExplosiveSource = ExplosiveSource,
+        .DustSource = DustSource,
+        .Activate = Activate,
+        .blastPressure = blastPressure,
         .ContaminantSourceMarker = ContaminantSourceMarker,
         .DispersionRate = DispersionRate,
         .DispersionType = DispersionType,

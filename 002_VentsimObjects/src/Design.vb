@@ -120,7 +120,7 @@ Public Class Design
             ' UIOptions.FansID.FanPower.
             If Me.Fan.Type = fanTypes.fanCatalogue Then
                 Return Me.Fan.fanFamilyGuid
-            ElseIf UIOptions.FansID.FanPower.ID.HasValue Then
+            ElseIf Me.Fan.ElectricalPower.ID.HasValue Then
                 Dim GUID As Guid = Me.Fan.ElectricalPower.ID.Value
                 Return UIOptions.FansID.FanPower(GUID)
             End If
@@ -133,7 +133,7 @@ Public Class Design
             ' This uses the same lookup as FanAtLocationGuid.
             If Me.Fan.Type = fanTypes.fanCatalogue Then
                 Return Me.Fan.fanFamilyGuid
-            ElseIf UIOptions.FansID.FanPower.ID.HasValue Then
+            ElseIf Me.Fan.ElectricalPower.ID.HasValue Then
                 Dim GUID As Guid = Me.Fan.ElectricalPower.ID.Value
                 Return UIOptions.FansID.FanPower(GUID)
             End If

@@ -164,10 +164,13 @@ Public Class HeatEvent
     ''' the other consistent with it.
     ''' </summary>
     Public Shared Operator =(ByVal c As HeatEvent, ByVal d As HeatEvent) As Boolean
-        Return True
+        ' Only index, endTime and fireEnd within 0.01 are compared; eventName, startTime and
+        ' every other field are ignored.
+        Return (c.index = d.index AndAlso c.endTime = d.endTime AndAlso _
+                Math.Abs(c.fireEnd - d.fireEnd) < 0.01)
     End Operator
     Public Shared Operator <>(ByVal c As HeatEvent, ByVal d As HeatEvent) As Boolean
-        Return True
+        Return Not c = d
     End Operator
 
 End Class

@@ -20,6 +20,7 @@ Public Class PipeOutput
         ' pipe directly.
         Me.Flow = New Flow(pipe)
         Me.Pressure = New Pressure(pipe)
+        Me.Parent = pipe
     End Sub
 
     Friend Property Parent As Pipes

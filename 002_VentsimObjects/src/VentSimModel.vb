@@ -56,33 +56,31 @@ Public Class VentSimModel
                 Dim temp1 As Integer
                 Dim temp2 As Integer
                 temp1 = index
-                temp2 = CInt(positionOveridge)
-                ' Each branch passes positionOveridge as the second argument, and it becomes the
-                ' result's type. A call that leaves it out therefore yields a result of type -1.
+                temp2 = dataType
                 Return ReturnData0(temp1, temp2, extension)
             Case 1
                 Dim temp1 As Integer
                 Dim temp2 As Integer
                 temp1 = index
-                temp2 = CInt(positionOveridge)
+                temp2 = dataType
                 Return ReturnData1(temp1, temp2, extension)
             Case 2
                 Dim temp1 As Integer
                 Dim temp2 As Integer
                 temp1 = CInt(index)
-                temp2 = CInt(positionOveridge)
+                temp2 = dataType
                 Return ReturnData2(temp1, temp2, extension)
             Case 3
                 Dim temp1 As Integer
                 Dim temp2 As Integer
                 temp1 = CInt(index)
-                temp2 = CInt(positionOveridge)
+                temp2 = dataType
                 Return ReturnData3(temp1, temp2, extension)
             Case 4
                 Dim temp1 As Integer
                 Dim temp2 As Integer
                 temp1 = CInt(index)
-                temp2 = CInt(positionOveridge)
+                temp2 = dataType
                 Return ReturnData4(temp1, temp2, extension)
         End Select
     End Function

@@ -166,6 +166,13 @@ Public Class Part003_BorrowDialog
     Sub CancelReturnsCancel()
         Assert.Equal(DialogResult.Cancel, Borrow(2, True, 0))
     End Sub
+
+    <Fact>
+    Sub InputBoxIsReleasedWhenDisposed()
+        Dim box As New DlgCustomInputBox
+        box.Dispose()
+        Assert.True(box.IsDisposed)
+    End Sub
 End Class
 
 Public Class Part003_LicenceManager

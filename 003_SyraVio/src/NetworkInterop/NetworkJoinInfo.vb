@@ -44,7 +44,7 @@ Friend NotInheritable Class NetworkJoinInfo
 ''' BufPtr receives a buffer owned by the network API. Pass it to NetApiBufferFree once the entries
 ''' have been read.
 ''' </summary>
-Public Declare Unicode Function NetServerEnum Lib "netapi32.dll" (ByVal ServerType As Integer, ByVal Level As Integer, ByRef BufPtr As Integer, ByVal PrefMaxLen As Integer, ByRef EntriesRead As Integer, ByRef TotalEntries As Integer, ByVal ServerTypes As Integer, ByVal Domain As String, ByRef ResumeHandle As Integer) As Integer
+Public Declare Unicode Function NetServerEnum Lib "netapi32.dll" (ByVal ServerType As Integer, ByVal Level As Integer, ByRef BufPtr As IntPtr, ByVal PrefMaxLen As Integer, ByRef EntriesRead As Integer, ByRef TotalEntries As Integer, ByVal ServerTypes As Integer, ByVal Domain As String, ByRef ResumeHandle As Integer) As Integer
 
 Public Declare Ansi Function NetApiBufferFree Lib "netapi32.dll" (ByVal BufPtr As Integer) As Integer
 

@@ -43,9 +43,9 @@ Public Class Part005_Graph
     Sub G1_AirwayLookupRules()
         Dim n = MakeNode()
         n.exitNodes.Add(New G.NodeConnection(0, 7))
-        Assert.Equal(-1, n.getConnectingAirway(7).Index)
+        Assert.Equal(0, n.getConnectingAirway(7).Index)
         n.exitNodes.Add(New G.NodeConnection(5, 4))
-        Assert.Throws(Of InvalidOperationException)(Sub() n.getConnectingAirway(4))
+        Assert.Equal(3, n.getConnectingAirway(4).Index)
     End Sub
 
     <Fact>
@@ -86,7 +86,7 @@ Public Class Part005_Graph
         Dim b As New G.EscapeDestination(gr) With {.Dest = 1, .ShortPathLength = 10}
         Assert.Equal("Mining", a.GetDestName())
         Assert.Equal("0 cfm", b.GetDestName())
-        Assert.Equal(0, a.CompareTo(b))
+        Assert.Equal(1, a.CompareTo(b))
         Assert.Throws(Of InvalidCastException)(Sub() a.CompareTo("x"))
     End Sub
 End Class

@@ -10,10 +10,8 @@ Public Class EscapeDestination
     End Sub
     Function CompareTo(ByVal obj As Object) As Integer Implements System.IComparable.CompareTo
         Dim sp = CType(obj, EscapeDestination)
-        ' The Single difference is rounded to Integer, so lengths less than 0.5 apart compare
-        ' equal, for example 10.4 - 10.0 = 0.4, which becomes 0. An argument that is not an
-        ' EscapeDestination throws.
-        Return (Me.ShortPathLength - sp.ShortPathLength)
+        ' Shorter paths sort first. An argument that is not an EscapeDestination throws.
+        Return Me.ShortPathLength.CompareTo(sp.ShortPathLength)
     End Function
     Private _graph As VentsimGraph
 

@@ -211,17 +211,17 @@ Public Class Node
     End Function
 
     Public Function getConnectingAirway(ByVal nodeConnection As Integer, Optional ByVal posOnly As Boolean = False) As typeAirwayDirection
-        ' SingleOrDefault throws if two exit links lead to the same node. A miss yields the
-        ' default NodeConnection, whose airway is 0, so airway 0 reads as no match.
-        Dim item = (From pair In exitNodes Where pair.node = nodeConnection).SingleOrDefault
+        ' The first link to the node is taken when parallel airways join the two. A miss yields
+        ' airway -1, so airway 0 is a real match.
+        Dim item = (From pair In exitNodes Where pair.node = nodeConnection).DefaultIfEmpty(New NodeConnection(-1, -1)).First
         ' Exits are checked first, so a node reached both ways reports direction -1.
-        If item.airway <> 0 Then
+        If item.airway <> -1 Then
             Return New typeAirwayDirection(item.airway, -1)
         End If
         ' With posOnly set, only exit links are searched.
         If Not posOnly Then
-            item = (From pair In entryNodes Where pair.node = nodeConnection).SingleOrDefault
-            If item.airway <> 0 Then
+            item = (From pair In entryNodes Where pair.node = nodeConnection).DefaultIfEmpty(New NodeConnection(-1, -1)).First
+            If item.airway <> -1 Then
                 Return New typeAirwayDirection(item.airway, 1)
             End If
         End If

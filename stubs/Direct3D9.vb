@@ -4,6 +4,9 @@ Namespace SharpDX.Direct3D9
     Public Class Device
     End Class
     Public Class Texture
+        Implements IDisposable
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
     End Class
     Public Class Direct3D
     End Class

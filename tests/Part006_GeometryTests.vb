@@ -20,6 +20,8 @@ Public Class Part006_GeometryTests
         verts.Sort()
         Assert.Equal({9.0, 1.0, 2.0}, verts.Select(Function(v) v.TruePosition.Y))
         Assert.True(verts(0).Equals(New Vertex(New Vector3(0, 9, 9))))
+        Dim v3 As New vectordbl3(1, 2, 3), v2 As New vectordbl2 With {.Z = 4}
+        Assert.Equal({0, 0}, {New SortVectorDBL3_References().Compare(v3, v3), New SortVectorDBL2().Compare(v2, v2)})
     End Sub
 
     Private Shared Function Layer() As ReferenceLayer

@@ -75,13 +75,25 @@ Public Class Part006_RecordTests
     Public Sub IconFlagsShowHideAndState()
         Dim w As New displayWindowStructure
         w.ShowIcons()
-        w.iconShock = False
         Assert.True(w.GetIconState())
+        w.iconShock = False
+        Assert.False(w.GetIconState())
         w.HideIcons()
         Assert.False(w.GetIconState() OrElse w.iconShock)
         w.ShowIcons()
         w.ShowIcons(False)
         Assert.False(w.iconFan OrElse w.iconShock)
+    End Sub
+
+    <Fact>
+    Public Sub SettingCopiesKeepTheirOwnValues()
+        Dim c As New colorConstructor With {.low = 2, .high = 9, .hideRange = True, .ranges = {New System.Drawing.PointF(1, 2)}}
+        Dim k = c.Clone()
+        Assert.True(k.low = 2 AndAlso k.high = 9 AndAlso k.hideRange)
+        Assert.Equal(c.ranges, k.ranges)
+        Dim cc As New CommonCopy With {.recirculatedAirwayLimit = 500}
+        cc.AnimationSpeed = 3
+        Assert.Equal({3, 500}, {cc.AnimationSpeed, cc.recirculatedAirwayLimit})
     End Sub
 
     <Fact>

@@ -314,6 +314,7 @@ Public Class CommonCopy
 
     Public ColorSpectrum As DefaultColorSpectrum
     Dim _layout As String
+    Dim _animationSpeed As Integer
     ''FEATURE_SEPARATION_START
     Public HVAC As Boolean
     Public _DefaultRoomHeight As Single
@@ -323,12 +324,10 @@ Public Class CommonCopy
     ''FEATURE_SEPARATION_END
     Public Property AnimationSpeed() As Integer
         Get
-            ' AnimationSpeed has no field of its own. It reads and writes
-            ' recirculatedAirwayLimit, so setting either one changes the other.
-            Return recirculatedAirwayLimit
+            Return _animationSpeed
         End Get
         Set(ByVal Value As Integer)
-            recirculatedAirwayLimit = Value
+            _animationSpeed = Value
         End Set
     End Property
 

@@ -15,11 +15,13 @@ Public Structure colorConstructor
     Public spreadMethod As Integer
 
     ''' <summary>
-    ''' Returns a structure with every field at its default: low and high 0, both arrays Nothing,
-    ''' all flags False.
+    ''' Returns a copy with its own ranges and colors arrays; the colorArray entries are shared.
     ''' </summary>
     Public Function Clone() As colorConstructor
-        Return New colorConstructor
+        Dim copy As colorConstructor = Me
+        copy.ranges = ranges?.ToArray
+        copy.colors = colors?.ToArray
+        Return copy
     End Function
 
 
@@ -272,12 +274,11 @@ Public Class displayWindowStructure
     End Function
 
     ''' <summary>
-    ''' True only when every icon flag is on except iconShock, which is not part of the test, so the
-    ''' shock setting never changes the result.
+    ''' True only when every icon flag is on, iconShock included.
     ''' </summary>
     Public Function GetIconState() As Boolean
 
-        Return iconFan And iconResistance And iconOrifice And iconHeat And iconGas And iconContaminant And iconRadon And iconOther
+        Return iconFan And iconResistance And iconOrifice And iconShock And iconHeat And iconGas And iconContaminant And iconRadon And iconOther
 
     End Function
     Public Sub IconStore()

@@ -181,6 +181,7 @@ Public Class ReferenceLayer
         OriginalImage = _picture
         ' TextureLayer keeps the old texture when conversion returns Nothing. Clearing it first
         ' means a failed load leaves no texture from the previous picture.
+        Texture?.Dispose()
         Texture = Nothing
         Call TextureLayer(_device, 1.0, setImageOpacity, imageToTexture)
         Call RecalculateTexture()
@@ -191,7 +192,9 @@ Public Class ReferenceLayer
         TextureCentreMapped = New Vector2(1, 1) : TextureScale = 1.0 : TextureRotation = 0
         ' Image.FromFile keeps the file open for as long as the image lives. It throws if the file
         ' is missing or is not an image.
+        OriginalImage?.Dispose()
         OriginalImage = Image.FromFile(_fileName)
+        Texture?.Dispose()
         Texture = Nothing
         Call TextureLayer(_device, 1.0, setImageOpacity, imageToTexture)
         Call RecalculateTexture()
@@ -204,7 +207,7 @@ Public Class ReferenceLayer
         ' Transparency is baked into the image before conversion, so a change to
         ' TextureTransparency needs another call here.
         Dim temp As Texture = imageToTexture(setImageOpacity(OriginalImage, TextureTransparency), _device)
-        If temp IsNot Nothing Then Texture = temp
+        If temp IsNot Nothing Then Texture?.Dispose() : Texture = temp
     End Sub
     Public Function RotationMatrix() As Matrix
         If TextureRotation <> 0 Then Return Matrix.RotationZ(-TextureRotation)
@@ -235,9 +238,8 @@ Public Class ReferenceLayer
         Dim _4Vector As Vector3 = 0.5 * (TextureScale * cosVector + AspectRatio * TextureScale * sinVector)
 
         For Each refElem As ReferenceElement In Elements3D
-            ' The first element without exactly four points ends the loop, so no later element
-            ' gets texture points.
-            If refElem.PointIDList.Count <> 4 Then Exit For
+            ' An element without exactly four points is skipped and gets no texture points.
+            If refElem.PointIDList.Count <> 4 Then Continue For
             Dim centrePoint As vectordbl3 = refElem.Centre.Position
             ' Elements3D is indexed by ID here, so each ID must equal the element's position in
             ' the list.

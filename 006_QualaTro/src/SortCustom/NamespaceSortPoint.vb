@@ -40,8 +40,10 @@ Namespace SortCustom
                     If a.Z > b.Z Then
                         Return 1
                     ElseIf a.Z = b.Z Then
-                        If a.W >= b.W Then
+                        If a.W > b.W Then
                             Return 1
+                        ElseIf a.W = b.W Then
+                            Return 0
                         Else
                             Return -1
                         End If
@@ -79,8 +81,10 @@ Namespace SortCustom
                     If a.Y > b.Y Then
                         Return 1
                     ElseIf a.Y = b.Y Then
-                        If a.X >= b.X Then
+                        If a.X > b.X Then
                             Return 1
+                        ElseIf a.X = b.X Then
+                            Return 0
                         Else
                             Return -1
                         End If
@@ -156,8 +160,10 @@ Namespace SortCustom
             b = y  ''second object
             ''Perform the comparison x,y.value
             With a
-                If .Z >= b.Z Then
+                If .Z > b.Z Then
                     Return -1
+                ElseIf .Z = b.Z Then
+                    Return 0
                 Else
                     Return 1
                 End If
@@ -168,7 +174,7 @@ Namespace SortCustom
     End Class
 
     ''' <summary>
-    ''' Puts the smallest X first: x goes ahead of y whenever y.X is at least x.X.
+    ''' Puts the smallest X first: x goes ahead of y whenever y.X is greater than x.X.
     ''' </summary>
     Public Class SortVectorDBL3_References
         Implements IComparer(Of vectordbl3)
@@ -181,8 +187,10 @@ Namespace SortCustom
             b = y  ''second object
             ''Perform the comparison x,y.value
             With a
-                If b.X >= .X Then  ''this is sorting x,y.x.
+                If b.X > .X Then  ''this is sorting x,y.x.
                     Return -1
+                ElseIf b.X = .X Then
+                    Return 0
                 Else
                     Return 1
                 End If
@@ -209,8 +217,10 @@ Namespace SortCustom
             If a.Y > b.Y Then
                 Return 1
             ElseIf a.Y = b.Y Then
-                If a.X >= b.X Then
+                If a.X > b.X Then
                     Return 1
+                ElseIf a.X = b.X Then
+                    Return 0
                 Else
                     Return -1
                 End If
@@ -326,7 +336,7 @@ Namespace SortCustom
     End Class
 
     ''' <summary>
-    ''' Puts the largest X first: x goes after y whenever x.X is not greater than y.X.
+    ''' Puts the largest X first: x goes after y whenever x.X is less than y.X.
     ''' </summary>
     Public Class SortVector3EWDBL
         Implements IComparer(Of vectordbl3)
@@ -340,8 +350,10 @@ Namespace SortCustom
             a = x 'first object
             b = y  ''second object
             ''Perform the comparison x,y.value
-            If a.X <= b.X Then
+            If a.X < b.X Then
                 Return 1
+            ElseIf a.X = b.X Then
+                Return 0
             Else
                 Return -1
             End If

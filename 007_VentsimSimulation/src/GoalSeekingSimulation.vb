@@ -116,7 +116,7 @@ Public Class GoalSeekingSimulation
         End Set
     End Property
     Public Sub revertToSavedValues(Optional alsoRevertToOriginalTypes As Boolean = True)
-        singleSimulation.revertToSavedValues(False)
+        singleSimulation.revertToSavedValues(alsoRevertToOriginalTypes)
         ' The methods are reloaded from g_st_solver after the copy reverts, undoing any method
         ' change made during the seek.
         v_adjust_method = g_st_solver.v_adjust_method
@@ -135,7 +135,7 @@ Public Class GoalSeekingSimulation
     End Property
     Public ReadOnly Property targetValue(Optional i As Integer = -1) As Double
         Get
-            Return singleSimulation.v_headings_prev(gs.v_targetAirways(gs.current_target))
+            Return singleSimulation.v_headings_prev(gs.v_targetAirways(If(i = -1, gs.current_target, i)))
         End Get
     End Property
 End Class

@@ -1,5 +1,4 @@
-' The solver and record stream that the model serializer keeps; the file reader and writer that
-' would use them have no logic in this library yet.
+' The solver and record stream that the model serializer keeps: plain declarations with no members.
 Namespace RecordLibrary
     Public Class NetworkSolver
     End Class

@@ -1,5 +1,5 @@
-' Graphics records that the manager and render windows hold; the renderer that would fill them is
-' not part of this library's jobs, so they carry no members.
+' Graphics records that the manager and render windows hold; they are declared here without
+' members.
 Public Class GraphicsContext
 End Class
 Public Class Track

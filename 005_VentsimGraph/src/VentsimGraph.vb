@@ -210,17 +210,17 @@ Public Class Node
         Return temp
     End Function
 
-    Public Function getConnectingAirway(ByVal nodeConnection As Integer, Optional ByVal posOnly As Boolean = False) As typeAirwayDirection
+    Public Function getConnectingAirway(ByVal queryNode As Integer, Optional ByVal posOnly As Boolean = False) As typeAirwayDirection
         ' The first link to the node is taken when parallel airways join the two. A miss yields
         ' airway -1, so airway 0 is a real match.
-        Dim item = (From pair In exitNodes Where pair.node = nodeConnection).DefaultIfEmpty(New NodeConnection(-1, -1)).First
+        Dim item = (From pair In exitNodes Where pair.node = queryNode).DefaultIfEmpty(New NodeConnection(-1, -1)).First
         ' Exits are checked first, so a node reached both ways reports direction -1.
         If item.airway <> -1 Then
             Return New typeAirwayDirection(item.airway, -1)
         End If
         ' With posOnly set, only exit links are searched.
         If Not posOnly Then
-            item = (From pair In entryNodes Where pair.node = nodeConnection).DefaultIfEmpty(New NodeConnection(-1, -1)).First
+            item = (From pair In entryNodes Where pair.node = queryNode).DefaultIfEmpty(New NodeConnection(-1, -1)).First
             If item.airway <> -1 Then
                 Return New typeAirwayDirection(item.airway, 1)
             End If

@@ -59,8 +59,7 @@ Public Class SimulationState
     ''' Returns the dynamic flag as read at the moment of the call.
     ''' </summary>
     Public Function DynamicS() As Boolean
-        Dim temp As Boolean = dynaSimInProgress
-        Return temp
+        Return dynaSimInProgress
     End Function
 
     ''' <summary>
@@ -68,9 +67,7 @@ Public Class SimulationState
     ''' and Paused are not part of this test.
     ''' </summary>
     Public Function SimInProgress() As Boolean
-        Dim temp As Boolean
-        temp = heatSimInProgress OrElse airSimInProgress OrElse dynaSimInProgress OrElse autoSimInProgress OrElse sensorUpdateInProgress OrElse gasSimInProgress OrElse timerSimInProgress
-        Return temp
+        Return heatSimInProgress OrElse airSimInProgress OrElse dynaSimInProgress OrElse autoSimInProgress OrElse sensorUpdateInProgress OrElse gasSimInProgress OrElse timerSimInProgress
     End Function
     Public Sub Reset(ByRef airways As Airway())
 

@@ -1,4 +1,4 @@
-Namespace Converters2
+Namespace Converters
     Module StringConverters
         ''' <summary>
         ''' Both converters return Nothing for any input, so callers need a null check.

@@ -1,6 +1,6 @@
 Imports SyraVio
 Imports StringSupport
-Imports Bootstrap2
+Imports Bootstrap
 Imports SharpDX
 Imports System.Reflection
 Imports LicenseClientApi
@@ -25,7 +25,7 @@ Namespace Globals
         Friend Settings As LicenseSettings = New LicenseSettings()
         Friend LicenseManager As ClsLicenseManager = New ClsLicenseManager(My.Resources.VentsimVisual, "", 1, 9)
         Friend SessionState As StringHelper = New StringHelper()
-        Friend ConfigReader As Bootstrap2.ConfigReader = New Bootstrap2.ConfigReader()
+        Friend ConfigReader As Bootstrap.ConfigReader = New Bootstrap.ConfigReader()
         Friend ScreenLayout As LicenseClient = New LicenseClient(1, 2)
         ''' <summary>
         ''' If creating the Direct3D 9 object throws, the module's type initializer fails, and every

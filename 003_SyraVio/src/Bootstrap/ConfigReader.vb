@@ -1,6 +1,6 @@
 Imports SyraVio
 
-Namespace Bootstrap2
+Namespace Bootstrap
     ''' <summary>
     ''' Each TryRead overload reads one value type from the lines and takes index ByRef. This lets a
     ''' caller chain reads through the same line array.

@@ -3,7 +3,6 @@
 Imports System.Management
 Imports System.Runtime.InteropServices
 Imports System.Text
-Imports SyraVio.enumLicenseType
 
 #End Region
 

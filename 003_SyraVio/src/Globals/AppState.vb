@@ -4,11 +4,9 @@ Imports Bootstrap
 Imports SharpDX
 Imports System.Reflection
 Imports LicenseClientApi
-Imports VZ3VwYr9anqCiaXgaN
 Imports Startup
 Imports Dialogs
 Imports NetworkInterop
-Imports doFqAuUN8xtfVbluvQ
 Imports ResourceLoading
 
 Namespace Globals

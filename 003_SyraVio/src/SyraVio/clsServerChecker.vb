@@ -1,4 +1,3 @@
-Imports SyraVio.enumLicenseType
 Imports System
 Imports System.Management
 Imports System.Net

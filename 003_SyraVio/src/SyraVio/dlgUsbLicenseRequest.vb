@@ -1,6 +1,6 @@
 Namespace SyraVio
 Public Class dlgUsbLicenseRequest
-    Private Sub Button1_Click(ByVal e As System.Object, ByVal m As System.EventArgs) Handles OK_Button.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
 
         Dim path As String
 #If bUseDongle Then
@@ -19,8 +19,8 @@ Public Class dlgUsbLicenseRequest
 
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(ByVal e As System.Object,
-                                       ByVal m As System.EventArgs) Handles LinkLabel1.LinkClicked
+    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object,
+                                       ByVal e As System.EventArgs) Handles LinkLabel1.LinkClicked
         Dim id As String = GetHDD_ID
         ' nmLicNumber holds the value between 20000000 and 879999999.
         Me.TxtBoxActivation.Text =  NewDLL.Activation.CreateUsbRequest(id,
@@ -28,8 +28,8 @@ Public Class dlgUsbLicenseRequest
 
     End Sub
 
-    Private Sub btnRequest_Click(ByVal e As System.Object,
-                                 ByVal m As System.EventArgs) Handles btnRequest.Click
+    Private Sub btnRequest_Click(ByVal sender As System.Object,
+                                 ByVal e As System.EventArgs) Handles btnRequest.Click
         Dim ms As String
         Dim path As String
 
@@ -65,7 +65,7 @@ Public Class dlgUsbLicenseRequest
 
     End Sub
 
-    Private Sub btnActivate_Click(ByVal e As System.Object, ByVal m As System.EventArgs) Handles btnActivate.Click
+    Private Sub btnActivate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnActivate.Click
         Dim ms As String
         Dim path As String
         Dim email As String
@@ -104,11 +104,11 @@ Public Class dlgUsbLicenseRequest
 
     End Sub
 
-    Private Sub OptComputer_CheckedChanged(ByVal e As System.Object, ByVal m As System.EventArgs) Handles OptComputer.CheckedChanged
+    Private Sub OptComputer_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptComputer.CheckedChanged
 
     End Sub
 
-    Private Sub optUSB_CheckedChanged(ByVal e As System.Object, ByVal m As System.EventArgs) Handles optUSB.CheckedChanged
+    Private Sub optUSB_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optUSB.CheckedChanged
 
     End Sub
 

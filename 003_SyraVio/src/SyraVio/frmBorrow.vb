@@ -4,15 +4,15 @@ Public Class frmBorrow
     ''' Borrow length in days; stays 0 until Borrow is clicked.
     ''' </summary>
     Public TimerValue As Single
-    Private Sub RadioButton4_CheckedChanged(ByVal e As System.Object, ByVal m As System.EventArgs) Handles RadioButton2.CheckedChanged
+    Private Sub RadioButton4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
 
     End Sub
 
-    Private Sub RadioButton1_CheckedChanged(ByVal e As System.Object, ByVal m As System.EventArgs) Handles RadioButton1.CheckedChanged
+    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
 
     End Sub
 
-    Private Sub OK_Button_Click(ByVal e As System.Object, ByVal m As System.EventArgs) Handles OK_Button.Click
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         If Me.RadioButton1.Checked Then
 
             ' Most values sit slightly above the whole-day count; 3 days is exact.
@@ -40,7 +40,7 @@ Public Class frmBorrow
 
     End Sub
 
-    Private Sub Cancel_Button_Click(ByVal e As System.Object, ByVal m As System.EventArgs) Handles Cancel_Button.Click
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Close()
     End Sub

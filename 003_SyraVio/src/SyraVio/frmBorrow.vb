@@ -4,7 +4,7 @@ Public Class frmBorrow
     ''' Borrow length in days; stays 0 until Borrow is clicked.
     ''' </summary>
     Public TimerValue As Single
-    Private Sub RadioButton4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
+    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
 
     End Sub
 

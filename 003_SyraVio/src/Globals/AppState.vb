@@ -22,9 +22,9 @@ Namespace Globals
 
         Friend Settings As LicenseSettings = New LicenseSettings()
         Friend LicenseManager As ClsLicenseManager = New ClsLicenseManager(My.Resources.VentsimVisual, "", 1, 9)
-        Friend SessionState As StringHelper = New StringHelper()
+        Friend LicenseService As StringHelper = New StringHelper()
         Friend ConfigReader As Bootstrap.ConfigReader = New Bootstrap.ConfigReader()
-        Friend ScreenLayout As LicenseClient = New LicenseClient(1, 2)
+        Friend LicenseClient As LicenseClient = New LicenseClient(1, 2)
         ''' <summary>
         ''' If creating the Direct3D 9 object throws, the module's type initializer fails, and every
         ''' later access to AppState throws TypeInitializationException.

@@ -8,7 +8,7 @@ Public Class ExternalControl
         ' The custom scheme is set up before its definition type is assigned, and CustomScheme is
         ' raised last.
         Themes.SetCustomDefinitionScheme()
-        Themes.r.CustomDefinitionType = uiString
+        Themes.Instance.CustomDefinitionType = uiString
         licensing.CustomScheme = True
     End Sub
 End Class

@@ -1,6 +1,6 @@
 Namespace SyraVio
     Public Class Themes
-        Public Shared r As New Themes
+        Public Shared Instance As New Themes
         Public CustomDefinitionType As String
 
         Public Shared Sub SetCustomDefinitionScheme()

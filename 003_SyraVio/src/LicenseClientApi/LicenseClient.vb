@@ -91,13 +91,11 @@ Friend Class LicenseClient
     End Function
 
     ''' <summary>
-    ''' WebClient is a reference type, so setting BaseAddress through request changes the caller's
-    ''' client. Relative addresses on it then resolve against the licensing URL.
+    ''' Sets the client's BaseAddress, so relative addresses on it resolve against the licensing
+    ''' URL.
     ''' </summary>
     Friend Sub ConfigureClient(ByRef client As WebClient)
-        Dim request = client
-
-        request.BaseAddress = StringHelper.LicensingUrl
+        client.BaseAddress = StringHelper.LicensingUrl
     End Sub
 
     ''' <summary>
@@ -183,8 +181,7 @@ Friend Class LicenseClient
         request.userCalling = StringHelper.userCalling
         request.version = StringHelper.clientVersion
         request.filterIdentifier = identifier
-        Dim response As Licensing.LicenseResponse = _wsClient.LicenseBorrowed(request)
-        Return response
+        Return _wsClient.LicenseBorrowed(request)
     End Function
 
     ''' <summary>
@@ -196,8 +193,7 @@ Friend Class LicenseClient
         request.userCalling = StringHelper.userCalling
         request.version = StringHelper.clientVersion
         request.filterToken = token
-        Dim response As Licensing.LicenseResponse = _wsClient.LicenseReturned(request)
-        Return response
+        Return _wsClient.LicenseReturned(request)
     End Function
 
     Friend Function DeactivateLicense(ByVal token As String) As Licensing.LicenseResponse
@@ -206,8 +202,7 @@ Friend Class LicenseClient
         request.userCalling = StringHelper.userCalling
         request.version = StringHelper.clientVersion
         request.filterToken = token
-        Dim response As Licensing.LicenseResponse = _wsClient.LicenseDelete(request)
-        Return response
+        Return _wsClient.LicenseDelete(request)
     End Function
 
     Friend Function BorrowLicense(ByVal token As String) As Licensing.LicenseResponse
@@ -216,12 +211,10 @@ Friend Class LicenseClient
         request.userCalling = StringHelper.userCalling
         request.version = StringHelper.clientVersion
         request.filterToken = token
-        Dim response As Licensing.LicenseResponse = _wsClient.LicenseVerified(request)
-        Return response
+        Return _wsClient.LicenseVerified(request)
     End Function
 
     Friend Function SendLicenseEmail(ByVal mailTo As String, ByVal mailToName As String, ByVal mailFrom As String, ByVal mailFromName As String) As Boolean
-        Dim response As Boolean
         Dim recommendation As Licensing.LicenseRequest = New Licensing.LicenseRequest
         recommendation.computerCalling = StringHelper.computerCalling
         recommendation.userCalling = StringHelper.userCalling
@@ -238,8 +231,7 @@ Friend Class LicenseClient
                "--- Recommendation: " &
                "--- End of Recommendation: " & vbNewLine &
                "--- ServerSyraVio Version " & StringHelper.buildDate
-        response = _wsClient.Recommendation(recommendation)
-        Return response
+        Return _wsClient.Recommendation(recommendation)
     End Function
 
     Friend Function SubmitLicenses(ByVal licenses As Licensing.License()) As Licensing.LicenseResponse
@@ -248,8 +240,7 @@ Friend Class LicenseClient
         request.userCalling = StringHelper.userCalling
         request.version = StringHelper.clientVersion
         request.Items = licenses
-        Dim response As Licensing.LicenseResponse = _wsClient.Licensing(request)
-        Return response
+        Return _wsClient.Licensing(request)
     End Function
 
     ''' <summary>
@@ -261,8 +252,7 @@ Friend Class LicenseClient
         request.userCalling = StringHelper.userCalling
         request.version = StringHelper.clientVersion
         request.Items = {license}
-        Dim response As Licensing.LicenseResponse = _wsClient.LicenseSend(request)
-        Return response
+        Return _wsClient.LicenseSend(request)
     End Function
 
     ''' <summary>
@@ -274,8 +264,7 @@ Friend Class LicenseClient
         request.userCalling = StringHelper.userCalling
         request.version = StringHelper.clientVersion
         request.filterIdentifier = license.identifier
-        Dim response As Licensing.LicenseResponse = _wsClient.LicenseModified(request)
-        Return response
+        Return _wsClient.LicenseModified(request)
     End Function
 
     ''' <summary>

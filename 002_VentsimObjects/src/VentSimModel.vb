@@ -53,35 +53,15 @@ Public Class VentSimModel
     Public Function GetReturnData(ByVal index As Integer, ByVal dataType As Integer, Optional ByVal extension As Boolean = False, Optional ByVal positionOveridge As Integer = -1) As dataValue
         Select Case dataType
             Case 0
-                Dim temp1 As Integer
-                Dim temp2 As Integer
-                temp1 = index
-                temp2 = dataType
-                Return ReturnData0(temp1, temp2, extension)
+                Return ReturnData0(index, dataType, extension)
             Case 1
-                Dim temp1 As Integer
-                Dim temp2 As Integer
-                temp1 = index
-                temp2 = dataType
-                Return ReturnData1(temp1, temp2, extension)
+                Return ReturnData1(index, dataType, extension)
             Case 2
-                Dim temp1 As Integer
-                Dim temp2 As Integer
-                temp1 = CInt(index)
-                temp2 = dataType
-                Return ReturnData2(temp1, temp2, extension)
+                Return ReturnData2(index, dataType, extension)
             Case 3
-                Dim temp1 As Integer
-                Dim temp2 As Integer
-                temp1 = CInt(index)
-                temp2 = dataType
-                Return ReturnData3(temp1, temp2, extension)
+                Return ReturnData3(index, dataType, extension)
             Case 4
-                Dim temp1 As Integer
-                Dim temp2 As Integer
-                temp1 = CInt(index)
-                temp2 = dataType
-                Return ReturnData4(temp1, temp2, extension)
+                Return ReturnData4(index, dataType, extension)
         End Select
     End Function
     ''' <summary>

@@ -32,14 +32,12 @@ Public Class Airway : Implements ICloneable
     Public Shadows Function Clone() As Object Implements ICloneable.Clone
         ' Both cloning paths end in the same member-wise copy, so Clone, CloneAirway and
         ' CloneAirwayIncludeIdentity all give the same result.
-        Dim deepCopy As Airway = CloneAirway()
-        Return deepCopy
+        Return CloneAirway()
     End Function
 
     ''' <summary> A deep clone of the Airway, suitable for when we want to reuse coordinates in multiple models </summary>
     Public Function CloneAirway() As Airway
-        Dim newAir As Airway = CloneAirwayIncludeIdentity()
-        Return newAir
+        Return CloneAirwayIncludeIdentity()
     End Function
 
     ''' <summary> A deep clone of the Airway, suitable for when we want to reuse coordinates in multiple models </summary>
@@ -47,9 +45,7 @@ Public Class Airway : Implements ICloneable
         ' MemberwiseClone copies each field as it stands. Parent, Output, Design and multiFlux
         ' therefore refer to the same objects as the source wherever those types are reference
         ' types.
-        Dim newAir As Airway = DirectCast(Me.MemberwiseClone(), Airway)
-
-        Return newAir
+        Return DirectCast(Me.MemberwiseClone(), Airway)
     End Function
 
 #End Region

@@ -442,7 +442,7 @@ Public Class TypeHeatSource
           }
         End If
 
-        Dim hs As New TypeHeatSource
+        Dim hs As TypeHeatSource
         ' Reached when fuel types or oxygen constraint differ, or when both sides burn fuel.
         ' A side with no fuel flow takes the fire's fuel type and oxygen constraint on a copy,
         ' and the two are then merged field by field as above.

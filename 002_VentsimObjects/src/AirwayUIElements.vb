@@ -133,9 +133,7 @@ Public Class AirwayUIElements
     ''' savings all start at their defaults rather than being copied.
     ''' </summary>
     Public Function Clone(ByRef newAirway As Airway) As AirwayUIElements
-        Dim out As New AirwayUIElements(newAirway)
-
-        Return out
+        Return New AirwayUIElements(newAirway)
     End Function
 
 #End Region

@@ -561,14 +561,14 @@ Public Class Presets
         ' empty colour.
         Dim gcolnull As New colorArray(Nothing)
         ' The top byte FF gives full alpha. An eight-digit hex literal is already a negative
-        ' Integer holding that ARGB bit pattern, so CInt leaves the bits as they are.
-        Dim gcol_darkred As New colorArray(New cColor(CInt(&HFF400000)))
-        Dim gcol_red As New colorArray(New cColor(CInt(&HFF800000)))
-        Dim gcol_yellow As New colorArray(New cColor(CInt(&HFFF5F207)))
-        Dim gcol_orange As New colorArray(New cColor(CInt(&HFFFFA100)))
-        Dim gcol_green As New colorArray(New cColor(CInt(&HFF00B000)))
-        Dim gcol_blue As New colorArray(New cColor(CInt(&HFF0000FF)))
-        Dim gcol_magenta As New colorArray(New cColor(CInt(&HFFB000B0)))
+        ' Integer holding that ARGB bit pattern.
+        Dim gcol_darkred As New colorArray(New cColor(&HFF400000))
+        Dim gcol_red As New colorArray(New cColor(&HFF800000))
+        Dim gcol_yellow As New colorArray(New cColor(&HFFF5F207))
+        Dim gcol_orange As New colorArray(New cColor(&HFFFFA100))
+        Dim gcol_green As New colorArray(New cColor(&HFF00B000))
+        Dim gcol_blue As New colorArray(New cColor(&HFF0000FF))
+        Dim gcol_magenta As New colorArray(New cColor(&HFFB000B0))
 
         '0 undefined/none
         ' 0 = undefined
@@ -585,7 +585,7 @@ Public Class Presets
             ' below red. For i = 1 that is 255 * 99 / 100 = 252 red, 255 * 98 / 100 = 250 green
             ' and 255 * 97 / 100 = 247 blue.
             Dim newColor As Color = Color.FromArgb(255, CInt(255 * (100 - (1 + (i - 1) * 4.25)) / 100), CInt(255 * (100 - (2 + (i - 1) * 4.25)) / 100), CInt(255 * (100 - (3 + (i - 1) * 4.25)) / 100))
-            Dim col As New colorArray(New cColor(CInt(newColor.ToArgb())))
+            Dim col As New colorArray(New cColor(newColor.ToArgb()))
             ' The offset of one is needed because entries 0 and 1 are already taken. The generated
             ' shades therefore fill indexes 2 through nColors + 1.
             result(i + 1) = col
@@ -593,7 +593,7 @@ Public Class Presets
 
         ' The ramp starts from the last entry before the ramp. When nColors is 0 that entry is the
         ' green at index 1.
-        Dim lastRedCol As cColor = CType(result(nColors + 1), colorArray).Index
+        Dim lastRedCol As cColor = result(nColors + 1).Index
         ' values = 100% fill = magenta
         Dim upperSpectrumText As Integer = nColors + 3
         result(upperSpectrumText) = gcol_magenta

@@ -13,7 +13,7 @@ Public Class AirwayType
     Public MergeIndex As Int16
     Public Height As Single
     Public Perimeter As Single
-    Public Srea As Single
+    Public Area As Single
     Public Shape As Int16
     Public FrictionType As Int16
     Public SortOrder As Single

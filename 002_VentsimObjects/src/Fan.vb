@@ -165,7 +165,7 @@ Public Class Fan
 	''' <summary>
 	''' Getter setter for fan type
 	''' </summary>
-	Public Property Fantypem As FanType
+	Public Property Type As FanType
 			Get
 
 			End Get

@@ -1,6 +1,6 @@
 Imports QualaTro
 
-''' <summary> Records the model and its presets hold; they carry no members yet. </summary>
+''' <summary> Records the model and its presets hold; they carry no members. </summary>
 Public Class ClimateState
 End Class
 Public Class GasState

@@ -77,10 +77,10 @@ Public Class AirwayUIElements
             If mAirway Is Nothing OrElse mAirway.map Is Nothing OrElse mAirway.map.ConnectorsCount <= 0 Then
                 Return out
             End If
-            Dim aa As QualaTro.TypeArrayValue = Nothing
+            Dim fileNames As QualaTro.TypeArrayValue = Nothing
 
-            If mAirway.map.FileName.iGet(aa) Then
-                out = aa.item(mAirway.map.Connectors.Fates).ToString
+            If mAirway.map.FileName.iGet(fileNames) Then
+                out = fileNames.item(mAirway.map.Connectors.Fates).ToString
             End If
             If String.IsNullOrEmpty(out) Then
                 Return ""

@@ -1,4 +1,4 @@
-' Records that the parts declare and hand on but whose contents no job of this library reads.
+' Records that other types hold or pass on; each carries only the members its users name.
 Public Class SensorSchemaType
 End Class
 Public Class SensorSchemaMapped

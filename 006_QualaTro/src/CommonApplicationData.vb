@@ -86,9 +86,7 @@ Public Class CommonApplicationData
 
     Public Overrides Function ToString() As String
 
-        Dim value As String = ApplicationFolderPath
-
-        Return value
+        Return ApplicationFolderPath
 
     End Function
 

@@ -129,9 +129,7 @@ Public Class SortByLineSegment
     ''' Gives the order by ascending freq: negative when x.freq is smaller, zero when they match.
     ''' </summary>
     Function Compare(ByVal x As linesegment3d_Sorted, ByVal y As linesegment3d_Sorted) As Integer
-        Dim Diff As Long
-        Diff = x.freq - y.freq
-        Return Diff
+        Return x.freq - y.freq
     End Function
 End Class
 

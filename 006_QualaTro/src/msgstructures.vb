@@ -148,7 +148,7 @@ End Class
         Next
         Return dupe
     End Function
-    Private Function Clone2() As Object Implements System.ICloneable.Clone
+    Private Function ICloneable_Clone() As Object Implements System.ICloneable.Clone
         Return Clone()
     End Function
 
